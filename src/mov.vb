@@ -1,0 +1,5 @@
+Namespace RenteRa
+Public Class mov
+
+End Class
+End Namespace

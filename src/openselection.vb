@@ -1,0 +1,5 @@
+Namespace RenteRa
+Public Class openselection
+
+End Class
+End Namespace

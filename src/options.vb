@@ -1,0 +1,5 @@
+Namespace RenteRa
+Public Class options
+
+End Class
+End Namespace

@@ -1,0 +1,5 @@
+Namespace RenteRa
+Public Class rtc
+
+End Class
+End Namespace

@@ -1,0 +1,5 @@
+Namespace RenteRa
+Public Class timeclock
+
+End Class
+End Namespace

@@ -1,0 +1,12 @@
+Public Class DemoTests
+
+    <Fact>
+    Public Sub DemoModeShowsTheDefaultsOfTheChosenType()
+        Using p As New Program()
+            p.StartDemo("TS16002")
+            p.WaitFor(Function() p.Main.TextBoxVoutSet.Text = "14.4")
+            Assert.Equal("Demo mode TS16002", p.Ask(Function() p.Main.ToolStripStatusConverterType.Text))
+        End Using
+    End Sub
+
+End Class

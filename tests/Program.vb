@@ -1,0 +1,89 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs TSConfig through its own start (My.MyApplication) on a UI thread of its own, and lets a
+''' test act on its forms there.
+''' </summary>
+Public Class Program
+    Implements IDisposable
+
+    Private ReadOnly UiThread As Thread
+    Private Failure As Exception
+    Public ReadOnly Property Main As RenteRa.main
+
+    Public Sub New()
+        UiThread = New Thread(AddressOf Run)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        WaitFor(Function() FindForm(Of RenteRa.main)() IsNot Nothing AndAlso FindForm(Of RenteRa.main)().IsHandleCreated)
+        _Main = FindForm(Of RenteRa.main)()
+    End Sub
+
+    Private Sub Run()
+        AddHandler Application.ThreadException, Sub(s, e) Failure = e.Exception
+        Try
+            Dim start = GetType(RenteRa.main).Assembly.GetType("My.MyApplication")
+            start.GetMethod("Main", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {New String() {}})
+        Catch ex As Exception
+            Failure = ex
+        End Try
+    End Sub
+
+    ''' <summary>The open form of type T, or Nothing.</summary>
+    Public Function FindForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+
+    ''' <summary>Runs action on the UI thread and returns what it returns.</summary>
+    Public Function Ask(Of T)(action As Func(Of T)) As T
+        If Failure IsNot Nothing Then Throw New Exception("The program failed", Failure)
+        Return CType(Main.Invoke(action), T)
+    End Function
+
+    Public Sub Act(action As Action)
+        Ask(Function()
+                action()
+                Return True
+            End Function)
+    End Sub
+
+    ''' <summary>Waits until condition, asked on the UI thread once it runs, holds.</summary>
+    Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim until = DateTime.Now.AddSeconds(seconds)
+        Do
+            If Failure IsNot Nothing Then Throw New Exception("The program failed", Failure)
+            If If(Main Is Nothing, condition(), Ask(condition)) Then Return
+            If DateTime.Now > until Then Throw New TimeoutException("Condition not met in time")
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ''' <summary>Waits for the modal dialog of type T and runs action on it.</summary>
+    Public Sub OnDialog(Of T As Form)(action As Action(Of T))
+        WaitFor(Function() FindForm(Of T)() IsNot Nothing AndAlso FindForm(Of T)().Visible)
+        Act(Sub() action(FindForm(Of T)()))
+    End Sub
+
+    ''' <summary>Starts demo mode for converterType from the connect dialog.</summary>
+    Public Sub StartDemo(converterType As String)
+        OnDialog(Of RenteRa.connect)(Sub(c)
+                                         c.ComboBoxType.Text = converterType
+                                         c.ButtonDemo.PerformClick()
+                                     End Sub)
+        WaitFor(Function() Main.GroupBoxSettings.Enabled)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            Act(Sub()
+                    For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x IsNot Main).ToList()
+                        f.Close()
+                    Next
+                    Main.Close()
+                End Sub)
+        Catch
+        End Try
+        UiThread.Join(10000)
+    End Sub
+End Class
