@@ -71,7 +71,7 @@ Public Class Program
                                          c.ComboBoxType.Text = converterType
                                          c.ButtonDemo.PerformClick()
                                      End Sub)
-        WaitFor(Function() Main.GroupBoxSettings.Enabled)
+        WaitFor(Function() Main.HelpText IsNot Nothing)     'monitor() loads the help after the defaults
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
