@@ -1233,7 +1233,7 @@ Partial Public Class main
                                 Wacht(trimDelay)
                                 If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(129) & ChrW(vl)) = True Then
                                     Wacht(trimDelay)
-                                    If CommS(5, 2, 200, "") = True Then     'verification before going to next setting
+                                    If CommS(5, 2, 200, "þ" & ChrW(17) & ChrW(31) & ChrW(128) & ChrW(2)) = True Then     'verification before going to next setting
                                         If Recbuf(0) = vh And Recbuf(1) = vl Then       'In verificatie zit enig tijdsvertraging. Evt wordt de ontvangststring niet tijdig gestopt. Daarom zelfs nu nog timeout laten optreden.
                                             'okay, go further
                                         Else
@@ -1303,12 +1303,12 @@ Partial Public Class main
                             vh = btw \ 256
                             vl = btw - vh * 256
                             commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
-                            If CommS(5, 1, 100, "" & ChrW(vh)) = True Then
+                            If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(130) & ChrW(vh)) = True Then
                                 Wacht(trimDelay)
                                 commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
-                                If CommS(5, 1, 100, "" & ChrW(vl)) = True Then
+                                If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(131) & ChrW(vl)) = True Then
                                     Wacht(trimDelay)
-                                    If CommS(5, 2, 200, "") = True Then     'verification before going to next setting
+                                    If CommS(5, 2, 200, "þ" & ChrW(17) & ChrW(31) & ChrW(130) & ChrW(2)) = True Then     'verification before going to next setting
                                         If Recbuf(0) = vh And Recbuf(1) = vl Then       'In verificatie zit enig tijdsvertraging. Evt wordt de ontvangststring niet tijdig gestopt. Daarom zelfs nu nog timeout laten optreden.
                                             'okay, go further
                                         Else
@@ -1327,11 +1327,11 @@ Partial Public Class main
                             dacwaarde = vin / SpFactor
                             vh = CByte(dacwaarde \ 256)
                             vl = CByte(dacwaarde - vh * 256)
-                            If CommS(5, 1, 100, "" & ChrW(vh)) = True Then
+                            If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(134) & ChrW(vh)) = True Then
                                 Wacht(trimDelay)
-                                If CommS(5, 1, 100, "" & ChrW(vl)) = True Then
+                                If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(135) & ChrW(vl)) = True Then
                                     Wacht(trimDelay)
-                                    If CommS(5, 2, 200, "") = True Then     'verification before going to next setting
+                                    If CommS(5, 2, 200, "þ" & ChrW(17) & ChrW(31) & ChrW(134) & ChrW(2)) = True Then     'verification before going to next setting
                                         If Recbuf(0) = vh And Recbuf(1) = vl Then       'In verificatie zit enig tijdsvertraging. Evt wordt de ontvangststring niet tijdig gestopt. Daarom zelfs nu nog timeout laten optreden.
                                             'okay, go further
                                         Else
@@ -1354,9 +1354,9 @@ Partial Public Class main
                             If Val(TextBoxIoutFloat.Text) > 20 Then TextBoxIoutFloat.Text = "20"
                             buf5 = Val(TextBoxIoutFloat.Text)
                             TextBoxIoutFloatBackup = buf5       'Save the value
-                            If CommS(5, 1, 100, "" & ChrW(buf5)) = True Then
+                            If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(132) & ChrW(buf5)) = True Then
                                 Wacht(trimDelay)
-                                If CommS(5, 1, 200, "") = True Then     'verification before going to next setting
+                                If CommS(5, 1, 200, "þ" & ChrW(17) & ChrW(31) & ChrW(132) & ChrW(1)) = True Then     'verification before going to next setting
                                     If Recbuf(0) = buf5 Then
                                         'okay, go further
                                     Else
@@ -1376,9 +1376,9 @@ Partial Public Class main
                             If Val(TextBoxDelayFloat.Text) > 255 Then TextBoxDelayFloat.Text = "255"
                             buf5 = Val(TextBoxDelayFloat.Text)
                             TextBoxDelayFloatBackup = buf5
-                            If CommS(5, 1, 100, "" & ChrW(buf5)) = True Then
+                            If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(133) & ChrW(buf5)) = True Then
                                 Wacht(trimDelay)
-                                If CommS(5, 1, 200, "") = True Then     'verification before going to next setting
+                                If CommS(5, 1, 200, "þ" & ChrW(17) & ChrW(31) & ChrW(133) & ChrW(1)) = True Then     'verification before going to next setting
                                     If Recbuf(0) = buf5 Then
                                         'okay, go further
                                     Else

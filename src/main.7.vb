@@ -987,32 +987,32 @@ Partial Public Class main
                                     ' checks the box. Any other value, an empty one included,
                                     ' unchecks it. Every check box and radio button line below
                                     ' works the same way.
-                                    If Setting = "CheckBoxIndicatorFlash" Then If Value = "1" Then CheckBoxIndicatorFlash.Checked = True Else : CheckBoxIndicatorFlash.Checked = False
-                                    If Setting = "CheckBoxMOV" Then If Value = "1" Then mov.CheckBoxMOV.Checked = True Else : mov.CheckBoxMOV.Checked = False
-                                    If Setting = "CheckBoxBraratiaBMS" Then If Value = "1" Then CheckBoxBraratiaBMS.Checked = True Else : CheckBoxBraratiaBMS.Checked = False
-                                    If Setting = "CheckBoxVProtect" Then If Value = "1" Then CheckBoxVProtect.Checked = True Else : CheckBoxVProtect.Checked = False
-                                    If Setting = "CheckBoxTempControl" Then If Value = "1" Then CheckBoxTempControl.Checked = True Else : CheckBoxTempControl.Checked = False
-                                    If Setting = "CheckBoxTProtect" Then If Value = "1" Then CheckBoxTProtect.Checked = True Else : CheckBoxTProtect.Checked = False
-                                    If Setting = "RadioButtonConverterNormalMode" Then If Value = "1" Then RadioButtonConverterNormalMode.Checked = True Else : RadioButtonConverterNormalMode.Checked = False
-                                    If Setting = "RadioButtonConverterDualModeMaster" Then If Value = "1" Then RadioButtonConverterDualModeMaster.Checked = True Else : RadioButtonConverterDualModeMaster.Checked = False
-                                    If Setting = "RadioButtonConverterDualModeSlave" Then If Value = "1" Then RadioButtonConverterDualModeSlave.Checked = True Else : RadioButtonConverterDualModeSlave.Checked = False
-                                    If Setting = "CheckBoxCurrentSource" Then If Value = "1" Then CheckBoxCurrentSource.Checked = True Else : CheckBoxCurrentSource.Checked = False
+                                    If Setting = "CheckBoxIndicatorFlash" Then If Value = "1" Then CheckBoxIndicatorFlash.Checked = True Else CheckBoxIndicatorFlash.Checked = False
+                                    If Setting = "CheckBoxMOV" Then If Value = "1" Then mov.CheckBoxMOV.Checked = True Else mov.CheckBoxMOV.Checked = False
+                                    If Setting = "CheckBoxBraratiaBMS" Then If Value = "1" Then CheckBoxBraratiaBMS.Checked = True Else CheckBoxBraratiaBMS.Checked = False
+                                    If Setting = "CheckBoxVProtect" Then If Value = "1" Then CheckBoxVProtect.Checked = True Else CheckBoxVProtect.Checked = False
+                                    If Setting = "CheckBoxTempControl" Then If Value = "1" Then CheckBoxTempControl.Checked = True Else CheckBoxTempControl.Checked = False
+                                    If Setting = "CheckBoxTProtect" Then If Value = "1" Then CheckBoxTProtect.Checked = True Else CheckBoxTProtect.Checked = False
+                                    If Setting = "RadioButtonConverterNormalMode" Then If Value = "1" Then RadioButtonConverterNormalMode.Checked = True Else RadioButtonConverterNormalMode.Checked = False
+                                    If Setting = "RadioButtonConverterDualModeMaster" Then If Value = "1" Then RadioButtonConverterDualModeMaster.Checked = True Else RadioButtonConverterDualModeMaster.Checked = False
+                                    If Setting = "RadioButtonConverterDualModeSlave" Then If Value = "1" Then RadioButtonConverterDualModeSlave.Checked = True Else RadioButtonConverterDualModeSlave.Checked = False
+                                    If Setting = "CheckBoxCurrentSource" Then If Value = "1" Then CheckBoxCurrentSource.Checked = True Else CheckBoxCurrentSource.Checked = False
                                     ' This key and CheckBoxAlternatorProtection both set
                                     ' PanelDCM.Enabled. The panel ends up following whichever of
                                     ' the two comes later in the file.
-                                    If Setting = "CheckBoxDynamicCurrentMaximum" Then If Value = "1" Then CheckBoxDynamicCurrentMaximum.Checked = True : PanelDCM.Enabled = True Else : CheckBoxDynamicCurrentMaximum.Checked = False : PanelDCM.Enabled = False
-                                    If Setting = "CheckBoxAlternatorProtection" Then If Value = "1" Then CheckBoxAlternatorProtection.Checked = True : PanelDCM.Enabled = True Else : CheckBoxAlternatorProtection.Checked = False : PanelDCM.Enabled = False
+                                    If Setting = "CheckBoxDynamicCurrentMaximum" Then If Value = "1" Then CheckBoxDynamicCurrentMaximum.Checked = True : PanelDCM.Enabled = True Else CheckBoxDynamicCurrentMaximum.Checked = False : PanelDCM.Enabled = False
+                                    If Setting = "CheckBoxAlternatorProtection" Then If Value = "1" Then CheckBoxAlternatorProtection.Checked = True : PanelDCM.Enabled = True Else CheckBoxAlternatorProtection.Checked = False : PanelDCM.Enabled = False
 
-                                    If Setting = "RadioButtonAANUITInput" Then If Value = "1" Then RadioButtonAANUITInput.Checked = True Else : RadioButtonAANUITInput.Checked = False
+                                    If Setting = "RadioButtonAANUITInput" Then If Value = "1" Then RadioButtonAANUITInput.Checked = True Else RadioButtonAANUITInput.Checked = False
                                     ' A value other than "1" also unchecks and disables
                                     ' CheckBoxOnOffInputVoltage. A CheckBoxOnOffInputVoltage line
                                     ' later in the file can check it again but does not re-enable
                                     ' it.
-                                    If Setting = "RadioButtonAANUITTril" Then If Value = "1" Then RadioButtonAANUITTril.Checked = True : CheckBoxOnOffInputVoltage.Enabled = True Else : RadioButtonAANUITTril.Checked = False : CheckBoxOnOffInputVoltage.Enabled = False : CheckBoxOnOffInputVoltage.Checked = False
+                                    If Setting = "RadioButtonAANUITTril" Then If Value = "1" Then RadioButtonAANUITTril.Checked = True : CheckBoxOnOffInputVoltage.Enabled = True Else RadioButtonAANUITTril.Checked = False : CheckBoxOnOffInputVoltage.Enabled = False : CheckBoxOnOffInputVoltage.Checked = False
 
                                     ' The check box also enables or disables its voltage and
                                     ' hysteresis boxes, so those follow the file value.
-                                    If Setting = "CheckBoxOnOffInputVoltage" Then If Value = "1" Then CheckBoxOnOffInputVoltage.Checked = True : TextBoxOnOffInputVoltage.Enabled = True : TextBoxOnOffInputHys.Enabled = True Else : CheckBoxOnOffInputVoltage.Checked = False : TextBoxOnOffInputVoltage.Enabled = False : TextBoxOnOffInputHys.Enabled = False
+                                    If Setting = "CheckBoxOnOffInputVoltage" Then If Value = "1" Then CheckBoxOnOffInputVoltage.Checked = True : TextBoxOnOffInputVoltage.Enabled = True : TextBoxOnOffInputHys.Enabled = True Else CheckBoxOnOffInputVoltage.Checked = False : TextBoxOnOffInputVoltage.Enabled = False : TextBoxOnOffInputHys.Enabled = False
                                     If Setting = "TextBoxOnOffInputVoltage" Then TextBoxOnOffInputVoltage.Text = Value
                                     If Setting = "TextBoxOnOffInputHys" Then TextBoxOnOffInputHys.Text = Value
 
@@ -1027,17 +1027,17 @@ Partial Public Class main
                                     If Setting = "TextBoxIoutFloat" Then TextBoxIoutFloat.Text = Value
                                     If Setting = "TextBoxDelayFloat" Then TextBoxDelayFloat.Text = Value
 
-                                    If Setting = "CheckBoxPin1" Then If Value = "1" Then CheckBoxPin1.Checked = True Else : CheckBoxPin1.Checked = False
-                                    If Setting = "CheckBoxPin2" Then If Value = "1" Then CheckBoxPin2.Checked = True Else : CheckBoxPin2.Checked = False
-                                    If Setting = "CheckBoxPin2Invert" Then If Value = "1" Then CheckBoxPin2Invert.Checked = True Else : CheckBoxPin2Invert.Checked = False
+                                    If Setting = "CheckBoxPin1" Then If Value = "1" Then CheckBoxPin1.Checked = True Else CheckBoxPin1.Checked = False
+                                    If Setting = "CheckBoxPin2" Then If Value = "1" Then CheckBoxPin2.Checked = True Else CheckBoxPin2.Checked = False
+                                    If Setting = "CheckBoxPin2Invert" Then If Value = "1" Then CheckBoxPin2Invert.Checked = True Else CheckBoxPin2Invert.Checked = False
                                     ' Only this key updates LabelSetting74Unit. A file without it
                                     ' leaves the sec radio button checked from above and the unit
                                     ' label unchanged.
-                                    If Setting = "RadioButton74Min" Then If Value = "1" Then RadioButton74Min.Checked = True : LabelSetting74Unit.Text = "min" Else : RadioButton74Sec.Checked = True : LabelSetting74Unit.Text = "sec"
+                                    If Setting = "RadioButton74Min" Then If Value = "1" Then RadioButton74Min.Checked = True : LabelSetting74Unit.Text = "min" Else RadioButton74Sec.Checked = True : LabelSetting74Unit.Text = "sec"
 
-                                    If Setting = "CheckBoxPIN1Powerdown" Then If Value = "1" Then CheckBoxPIN1Powerdown.Checked = True Else : CheckBoxPIN1Powerdown.Checked = False
-                                    If Setting = "CheckBoxTProtect" Then If Value = "1" Then CheckBoxTProtect.Checked = True Else : CheckBoxTProtect.Checked = False
-                                    If Setting = "CheckBoxNoise" Then If Value = "1" Then CheckBoxNoise.Checked = True Else : CheckBoxNoise.Checked = False
+                                    If Setting = "CheckBoxPIN1Powerdown" Then If Value = "1" Then CheckBoxPIN1Powerdown.Checked = True Else CheckBoxPIN1Powerdown.Checked = False
+                                    If Setting = "CheckBoxTProtect" Then If Value = "1" Then CheckBoxTProtect.Checked = True Else CheckBoxTProtect.Checked = False
+                                    If Setting = "CheckBoxNoise" Then If Value = "1" Then CheckBoxNoise.Checked = True Else CheckBoxNoise.Checked = False
 
                                     ' Skips the CRLF to reach the start of the next line.
                                     p1 = p2 + 2

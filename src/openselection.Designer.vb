@@ -20,7 +20,7 @@ Partial Class openselection
         Me.RadioButton2.Location = New System.Drawing.Point(12, 36)
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.Size = New System.Drawing.Size(300, 20)
-        Me.RadioButton2.Text = "24 V default settings (BMS in slave mode)"
+        Me.RadioButton2.Text = "24 V default settings (BMS settings in dual mode master)"
         Me.RadioButton3.Location = New System.Drawing.Point(12, 60)
         Me.RadioButton3.Name = "RadioButton3"
         Me.RadioButton3.Size = New System.Drawing.Size(300, 20)
