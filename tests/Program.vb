@@ -81,6 +81,14 @@ Public Class Program
                         f.Close()
                     Next
                     Main.Close()
+                    ' Under Mono, ExitThread posts its quit message to the context's main form,
+                    ' which is closed by now; with the main form cleared it reaches the loop.
+                    Dim app = GetType(RenteRa.main).Assembly.GetType("My.MyProject").GetProperty("Application", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+                    Dim quit As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+                    AddHandler quit.Tick, Sub()
+                                              CType(app, ApplicationServices.WindowsFormsApplicationBase).ApplicationContext.MainForm = Nothing
+                                              Application.ExitThread()
+                                          End Sub
                 End Sub)
         Catch
         End Try
