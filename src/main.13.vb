@@ -12,7 +12,7 @@ Partial Public Class main
         DelayDone = False
         TimDelay.Interval = Math.Max(ms, 1)
         TimDelay.Start()
-        Do Until DelayDone
+        Do Until DelayDone Or IsDisposed          'A closed form's timer no longer ticks
             Application.DoEvents()
             Threading.Thread.Sleep(1)
         Loop

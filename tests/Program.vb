@@ -82,11 +82,14 @@ Public Class Program
                     Next
                     Main.Close()
                     ' Under Mono, ExitThread posts its quit message to the context's main form,
-                    ' which is closed by now; with the main form cleared it reaches the loop.
+                    ' which is closed by now (without one, to a window of the first UI thread of
+                    ' the process); a new main form of this thread lets it reach this loop.
                     Dim app = GetType(RenteRa.main).Assembly.GetType("My.MyProject").GetProperty("Application", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
                     Dim quit As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
                     AddHandler quit.Tick, Sub()
-                                              CType(app, ApplicationServices.WindowsFormsApplicationBase).ApplicationContext.MainForm = Nothing
+                                              Dim f As New Form
+                                              Dim h = f.Handle
+                                              CType(app, ApplicationServices.WindowsFormsApplicationBase).ApplicationContext.MainForm = f
                                               Application.ExitThread()
                                           End Sub
                 End Sub)
