@@ -289,7 +289,7 @@ Partial Public Class flash
                         End If
                         main.Wacht(100)
                         txtT.Text = txtT.Text + vbCrLf + "Bootloader read version number of attempts: " + Format(3 - BookByte, "") + ". "
-                        If CommS(6, 4, 200, "") = True Then
+                        If CommS(6, 4, 200, ChrW(&HF) + ChrW(&HF) + ChrW(0) + ChrW(2) + ChrW(&HFE) + ChrW(4)) = True Then
                             If Recbuf(2) = 0 Then
                                 RecCount = main.SerPort.BytesToRead
                                 For BytePosition = 1 To RecCount
@@ -1167,7 +1167,7 @@ StartUserProgram:
             ProgressBar1.Visible = True
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = MaxblockNummer
-            SendStringBegin = ""
+            SendStringBegin = ChrW(&HF) + ChrW(&HF) + ChrW(3)
             SendString1 = Chr(4)
             SendString2 = Chr(5)
             If TaalIndex = 0 Then
@@ -1405,7 +1405,7 @@ StartUserProgram:
             For pnn = 1 To AantalVolle16Blocks
 
                 ProgressBar1.Value = pnn
-                MP(pnn, 1) = "" 'string met schrijfcommando en data
+                MP(pnn, 1) = ChrW(&HF) + ChrW(&HF) + ChrW(2) + ChrW(2) 'string met schrijfcommando en data
 
                 BytePositon = 4
                 NumberWritten = 4
@@ -1703,7 +1703,7 @@ StartUserProgram:
             HB1 = mloc \ &H100
             HB2 = mloc - HB1 * &H100
 
-            SendString = "" + ChrW(AantalBytes) 'aantal data (0 + 1 voor prog.data)
+            SendString = ChrW(&HF) + ChrW(&HF) + ChrW(1) + ChrW(AantalBytes) 'aantal data (0 + 1 voor prog.data)
             NumberWritten = 4 '4
             RecData = 1 + AantalBytes
 
