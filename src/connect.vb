@@ -3,6 +3,7 @@ Public Class connect
 
     Private Sub connect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         main.DemoMode = False           'Closing without a choice ends the program
+        main.ConnectMode = ""
         If ComboBoxType.SelectedIndex < 0 Then ComboBoxType.SelectedIndex = 1
     End Sub
 
@@ -13,6 +14,20 @@ Public Class connect
         Connected = False
         ConverterType = ComboBoxType.Text
         main.DemoMode = True
+        Me.DialogResult = DialogResult.OK
+    End Sub
+
+    ''' <summary>
+    ''' Firmware update in boot mode for the type chosen by hand, on the port in the box: monitor()
+    ''' goes on as in demo mode (no LoadConfig) and hands it to flash.StartBootmodeFlash.
+    ''' </summary>
+    Private Sub ButtonBootMode_Click(sender As Object, e As EventArgs) Handles ButtonBootMode.Click
+        If main.SerPort.IsOpen Then main.SerPort.Close()
+        main.SerPort.PortName = ComboBoxPort.Text
+        Connected = False
+        ConverterType = ComboBoxType.Text
+        main.DemoMode = True
+        main.ConnectMode = "boot"
         Me.DialogResult = DialogResult.OK
     End Sub
 

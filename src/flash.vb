@@ -341,6 +341,7 @@ Partial Public Class flash
 
                 End If
                 IgnoreTimeOut = False
+                Me.Enabled = True           'else cmdProg stays disabled with the form and flash_FormClosing refuses
                 cmdProg.Enabled = True
                 cmdSluiten.Enabled = True
                 chkVer.Enabled = True
@@ -1764,7 +1765,10 @@ StartUserProgram:
                 SendBuf(bytepositie - 1) = AscW(Mid(SendString, bytepositie, 1))
             Next bytepositie
 
-            main.SerPort.ReceivedBytesThreshold = 255
+            Try
+                main.SerPort.ReceivedBytesThreshold = 255
+            Catch               'Mono's SerialPort does not implement it (and raises no DataReceived)
+            End Try
             If Comm(NumberWritten, 0, 500, SendBuf) Then 'Verzoek kwalificatie met pakketnummer
             Else
                 If TaalIndex = 0 Then

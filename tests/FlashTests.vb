@@ -1,0 +1,70 @@
+Public Class FlashTests
+    Implements IDisposable
+
+    ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "tsconfig-flash-" & Guid.NewGuid().ToString("N"))
+    ReadOnly MemoryFile As String = IO.Path.Combine(Folder, "memory")
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(Folder)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub BootModeProgramsTheFileForTheTypeChosenByHand()
+        Using s As New StandIn("TS16002", "--boot --memory=" & MemoryFile), p As New Program()
+            p.OnDialog(Of RenteRa.connect)(Sub(c)
+                                               c.ComboBoxPort.Text = s.Port
+                                               c.ComboBoxType.Text = "TS16002"
+                                               c.ButtonBootMode.PerformClick()
+                                           End Sub)
+            p.WaitFor(Function() p.FindForm(Of RenteRa.flash)() IsNot Nothing)
+            p.Act(Sub() p.FindForm(Of RenteRa.flash)().chkVer.Checked = True)
+            ChooseFile(p, HexFile("ts162v14"))
+            Answer(p, "Yes")                                        'Start programming ts162v14 ?
+            p.WaitFor(Function() p.FindForm(Of RenteRa.flash)() Is Nothing AndAlso p.FindForm(Of RenteRa.connect)() IsNot Nothing AndAlso p.FindForm(Of RenteRa.connect)().Visible, 60)
+            Assert.Equal(Program16, Memory(&H1F0, 48))
+            Assert.Equal("", p.Ask(Function() p.Main.ConnectMode))     'the next choice is not boot mode again
+        End Using
+    End Sub
+
+    'What the memory holds at 01F0..021F after the file of HexFile is programmed: its 16 bytes at 0200
+    ReadOnly Program16 As Byte() = Enumerable.Repeat(CByte(&HFF), 16).Concat(Enumerable.Range(0, 16).Select(Function(i) CByte(i))).Concat(Enumerable.Repeat(CByte(&HFF), 16)).ToArray()
+
+    ''' <summary>The minimal HEX file of protocol.md (00..0F at 0200) as Folder/name.hex.</summary>
+    Function HexFile(name As String) As String
+        Dim file = IO.Path.Combine(Folder, name & ".hex")
+        IO.File.WriteAllText(file, ":10020000000102030405060708090A0B0C0D0E0F76" & vbCrLf & ":00000001FF" & vbCrLf)
+        Return file
+    End Function
+
+    ''' <summary>The stand-in's program memory from address a, n bytes.</summary>
+    Function Memory(a As Integer, n As Integer) As Byte()
+        Dim b(n - 1) As Byte
+        Using f As New IO.FileStream(MemoryFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
+            f.Seek(a, IO.SeekOrigin.Begin)
+            f.Read(b, 0, n)
+        End Using
+        Return b
+    End Function
+
+    ''' <summary>Types file into the open file dialog (Mono's own form) and clicks Open.</summary>
+    Shared Sub ChooseFile(p As Program, file As String)
+        Dim dialog As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+        p.WaitFor(Function() dialog() IsNot Nothing AndAlso dialog().Visible)
+        p.Act(Sub()
+                  dialog().Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                  dialog().Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+              End Sub)
+    End Sub
+
+    ''' <summary>Waits for a message box and clicks its button named answer.</summary>
+    Shared Sub Answer(p As Program, answer As String)
+        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+        p.WaitFor(Function() box() IsNot Nothing AndAlso box().Visible)
+        p.Act(Sub() box().Controls.OfType(Of Button)().First(Function(b) b.Text = answer).PerformClick())
+    End Sub
+
+End Class
