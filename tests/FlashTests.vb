@@ -6,6 +6,7 @@ Public Class FlashTests
 
     Public Sub New()
         IO.Directory.CreateDirectory(Folder)
+        SaveSetting("TSConfig", "Path", "Software_Last", Folder)    'the file dialog opens where the last firmware file was
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -55,8 +56,9 @@ Public Class FlashTests
         Dim dialog As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
         p.WaitFor(Function() dialog() IsNot Nothing AndAlso dialog().Visible)
         p.Act(Sub()
-                  dialog().Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                  dialog().Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                  Dim d = dialog()
+                  d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                  d.BeginInvoke(Sub() d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick())    'may show a message
               End Sub)
     End Sub
 
