@@ -74,6 +74,22 @@ Public Class Program
         WaitFor(Function() Main.HelpText IsNot Nothing)     'monitor() loads the help after the defaults
     End Sub
 
+    ''' <summary>Connects through the connect dialog to port, chosen by hand.</summary>
+    Public Sub Connect(port As String)
+        OnDialog(Of RenteRa.connect)(Sub(c)
+                                         c.RadioButtonCOMmanual.Checked = True
+                                         c.ComboBoxPort.Text = port
+                                         c.BeginInvoke(Sub() c.ButtonConnect.PerformClick())     'may show a MsgBox
+                                     End Sub)
+    End Sub
+
+    ''' <summary>Waits for a message box (MsgBox) and closes it.</summary>
+    Public Sub CloseMessage()
+        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+        WaitFor(Function() box() IsNot Nothing)
+        Act(Sub() box().Close())
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             Act(Sub()
@@ -84,6 +100,9 @@ Public Class Program
                 End Sub)
         Catch
         End Try
+        'Mono loses the quit of a main form closed inside monitor()'s DoEvents: the UI thread would
+        'stay, and take the X events that the next test's UI thread waits for.
+        If Not UiThread.Join(2000) Then UiThread.Abort()
         UiThread.Join(10000)
     End Sub
 End Class

@@ -16,7 +16,7 @@ Module Converter
     Dim Long22 As Boolean           'TS16002/TS800C3: 22-byte FE D0, 8-byte FE CF, SpFactor scale
     Dim Link As FileStream
     Dim Socat As Process
-    Dim Folder As String
+    Dim Port As String              'the program's end of the pty pair; the stand-in's is Port & "c"
     Dim Inbuf(4095) As Byte
     Dim InCount, InPos As Integer
     Dim S(255) As Byte              'settings memory: index i = 42 + k for byte k of FE 11 1F 2A N
@@ -41,15 +41,15 @@ Module Converter
                 Save(0, 65536)
             End If
         Next
-        Folder = Path.Combine(Path.GetTempPath(), "tsconfig-standin-" & Process.GetCurrentProcess().Id)
-        Directory.CreateDirectory(Folder)
-        Socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Folder & "/port pty,raw,echo=0,link=" & Folder & "/converter") With {.UseShellExecute = False})
-        Do Until File.Exists(Folder & "/port") And File.Exists(Folder & "/converter")
+        Port = Path.Combine(Path.GetTempPath(), "ts" & Process.GetCurrentProcess().Id)    'short: it fits the port box
+        Socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0,link=" & Port & "c") With {.UseShellExecute = False})
+        Do Until File.Exists(Port) And File.Exists(Port & "c")
             Threading.Thread.Sleep(10)
         Loop
-        Link = New FileStream(Folder & "/converter", FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
-        Console.WriteLine("Port: " & Folder & "/port")
+        Link = New FileStream(Port & "c", FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+        Console.WriteLine("Port: " & Port)
         Console.WriteLine(Typ & " stand-in (firmware " & Firmware(Typ) & If(Mode = "boot", ", in its bootloader", "") & ") ready")
+        AddHandler Console.CancelKeyPress, Sub(o, e) Quit()
         Dim t As New Threading.Thread(AddressOf Control)
         t.IsBackground = True
         t.Start()
@@ -70,9 +70,12 @@ Module Converter
     End Sub
 
     Sub Quit()
-        If Not Socat.HasExited Then Socat.Kill()
-        Directory.Delete(Folder, True)
-        Environment.Exit(0)
+        SyncLock Firmware
+            File.Delete(Port)
+            File.Delete(Port & "c")
+            If Not Socat.HasExited Then Socat.Kill()
+            Environment.Exit(0)
+        End SyncLock
     End Sub
 
     ''' <summary>Factory settings: 14.4 V out, 40 A, undervoltage 12.0 V, protections off.</summary>
@@ -120,7 +123,11 @@ Module Converter
 
     Function NextByte() As Byte
         If InPos = InCount Then
-            InCount = Link.Read(Inbuf, 0, Inbuf.Length)
+            Try
+                InCount = Link.Read(Inbuf, 0, Inbuf.Length)
+            Catch                                   'socat has ended
+                InCount = 0
+            End Try
             InPos = 0
             If InCount = 0 Then Quit()
         End If
