@@ -2,7 +2,7 @@
 ''' Stands in for a TS-series DC-DC converter on its serial port (no converter is attached here).
 ''' Usage: mono Converter.exe TYPE [--boot] [--memory=FILE]   (TYPE: TS16002, TS800C3 or TS800C)
 ''' It makes a pseudo-terminal pair with socat, prints "Port: PATH" (the program's end), and
-''' answers on the other end as ../../shared/notes/protocol.md says: the application commands from
+''' answers on the other end as the protocol notes (shared/notes/protocol.md) say: the commands from
 ''' its own settings memory (FE 02/01 1F i v write it, FE 11/FE 30 read it back) and measurements
 ''' computed from it, and, after the user-mode handshake (02, 00, 55, 00) or when started with
 ''' --boot (the firmware sits in its bootloader), the bootloader frames over a 64 KB program
@@ -80,7 +80,7 @@ Module Converter
 
     ''' <summary>Factory settings: 14.4 V out, 40 A, undervoltage 12.0 V, protections off.</summary>
     Sub Factory()
-        S(42) = &H40                            'k0: on/off by the input voltage
+        S(42) = &H41                            'k0: on/off by the sensor, input voltage check on
         S(48) = 133                             'k6: Vout 14.4 V (19-byte types)
         S(49) = 40 : Limit = 40                 'k7: max current
         S(50) = 60                              'k8: max temperature
