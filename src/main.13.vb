@@ -6,13 +6,13 @@ Partial Public Class main
     Public RecTimeout As Boolean
 
     ''' <summary>
-    ''' Waits ms milliseconds while the user interface keeps running.
+    ''' Waits ms milliseconds while the user interface keeps running, or until the form closes.
     ''' </summary>
     Public Sub Wacht(ByVal ms As Integer)
         DelayDone = False
         TimDelay.Interval = Math.Max(ms, 1)
         TimDelay.Start()
-        Do Until DelayDone
+        Do Until DelayDone Or ApplicationIsClosing
             Application.DoEvents()
             Threading.Thread.Sleep(1)
         Loop
@@ -42,6 +42,12 @@ Partial Public Class main
         TimerAppStart.Stop()
         TimerAppStart.Enabled = False
         monitor()
+        If ApplicationIsClosing Then
+            'Under Mono the quit of a main form closed during monitor()'s DoEvents is lost, and
+            'ExitThread posts its own to the main form while it is still set.
+            My.Application.ApplicationContext.MainForm = Nothing
+            Application.ExitThread()
+        End If
     End Sub
 
     Private Sub TimerStatus_Tick(sender As Object, e As EventArgs) Handles TimerStatus.Tick

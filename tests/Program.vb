@@ -15,6 +15,7 @@ Public Class Program
         UiThread = New Thread(AddressOf Run)
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.IsBackground = True
+        RenteRa.common.ApplicationIsClosing = False     'as in a new process
         UiThread.Start()
         WaitFor(Function() FindForm(Of RenteRa.main)() IsNot Nothing AndAlso FindForm(Of RenteRa.main)().IsHandleCreated)
         _Main = FindForm(Of RenteRa.main)()
@@ -97,20 +98,12 @@ Public Class Program
                         f.Close()
                     Next
                     Main.Close()
-                    ' Under Mono, ExitThread posts its quit message to the context's main form,
-                    ' which is closed by now; with the main form cleared it reaches the loop.
-                    Dim app = GetType(RenteRa.main).Assembly.GetType("My.MyProject").GetProperty("Application", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-                    Dim quit As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
-                    AddHandler quit.Tick, Sub()
-                                              CType(app, ApplicationServices.WindowsFormsApplicationBase).ApplicationContext.MainForm = Nothing
-                                              Application.ExitThread()
-                                          End Sub
                 End Sub)
         Catch
         End Try
-        'Mono loses the quit of a main form closed inside monitor()'s DoEvents: the UI thread would
-        'stay, and take the X events that the next test's UI thread waits for.
-        If Not UiThread.Join(2000) Then UiThread.Abort()
-        UiThread.Join(10000)
+        'The program ends its UI thread's loop by a quit message to a window of Mono's that the first
+        'UI thread of the process owns, so a later one may stay; it would take the X events that the
+        'next test's UI thread waits for.
+        If Not UiThread.Join(1000) Then UiThread.Abort()
     End Sub
 End Class
