@@ -41,6 +41,17 @@ Public Class HelpTests
     End Sub
 
     <Fact>
+    Public Sub AnEditEnablesSendButLoadingTheSettingsDoesNot()
+        Using s As New StandIn("TS16002"), p As New Program()
+            p.Connect(s.Port)
+            p.WaitFor(Function() p.Main.ButtonReset.Enabled)        'LoadConfig filled the boxes while IgnoreChange
+            Assert.False(p.Ask(Function() p.Main.ButtonSendSettings.Enabled))
+            p.Act(Sub() p.Main.TextBoxHyst.Text = "0.7")
+            Assert.True(p.Ask(Function() p.Main.ButtonSendSettings.Enabled AndAlso p.Main.ButtonRefresh.Enabled))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OutputVoltageChangeStartsTheBlinkingWarningAndAClickEndsIt()
         Using p As New Program()
             p.StartDemo("TS16002")
@@ -63,8 +74,7 @@ Public Class HelpTests
                       p.Main.TextBoxOnderspanning.Text = "22"
                       p.Main.BeginInvoke(Sub() p.Main.TextBoxMaxStroom.Text = "30")   ' limit 28: a warning MsgBox
                   End Sub)
-            p.WaitFor(Function() Application.OpenForms.OfType(Of Form)().Any(Function(f) f.GetType().Name = "MessageBoxForm"))
-            p.Act(Sub() Application.OpenForms.OfType(Of Form)().First(Function(f) f.GetType().Name = "MessageBoxForm").Close())
+            p.CloseMessage()
             p.WaitFor(Function() p.Main.TextBoxMaxStroom.BackColor <> Drawing.Color.Red)
             p.WaitFor(Function() p.Main.TextBoxMaxStroom.BackColor = Drawing.Color.Red)
             p.Act(Sub() p.Main.TextBoxMaxStroom.Text = "20")
