@@ -15,6 +15,7 @@ Public Class Program
         UiThread = New Thread(AddressOf Run)
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.IsBackground = True
+        RenteRa.common.ApplicationIsClosing = False     'as in a new process
         UiThread.Start()
         WaitFor(Function() FindForm(Of RenteRa.main)() IsNot Nothing AndAlso FindForm(Of RenteRa.main)().IsHandleCreated)
         _Main = FindForm(Of RenteRa.main)()
@@ -74,6 +75,22 @@ Public Class Program
         WaitFor(Function() Main.HelpText IsNot Nothing)     'monitor() loads the help after the defaults
     End Sub
 
+    ''' <summary>Connects through the connect dialog to port, chosen by hand.</summary>
+    Public Sub Connect(port As String)
+        OnDialog(Of RenteRa.connect)(Sub(c)
+                                         c.RadioButtonCOMmanual.Checked = True
+                                         c.ComboBoxPort.Text = port
+                                         c.BeginInvoke(Sub() c.ButtonConnect.PerformClick())     'may show a MsgBox
+                                     End Sub)
+    End Sub
+
+    ''' <summary>Waits for a message box (MsgBox) and closes it.</summary>
+    Public Sub CloseMessage()
+        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+        WaitFor(Function() box() IsNot Nothing)
+        Act(Sub() box().Close())
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             Act(Sub()
@@ -81,20 +98,12 @@ Public Class Program
                         f.Close()
                     Next
                     Main.Close()
-                    ' Under Mono, ExitThread posts its quit message to the context's main form,
-                    ' which is closed by now (without one, to a window of the first UI thread of
-                    ' the process); a new main form of this thread lets it reach this loop.
-                    Dim app = GetType(RenteRa.main).Assembly.GetType("My.MyProject").GetProperty("Application", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-                    Dim quit As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
-                    AddHandler quit.Tick, Sub()
-                                              Dim f As New Form
-                                              Dim h = f.Handle
-                                              CType(app, ApplicationServices.WindowsFormsApplicationBase).ApplicationContext.MainForm = f
-                                              Application.ExitThread()
-                                          End Sub
                 End Sub)
         Catch
         End Try
-        UiThread.Join(10000)
+        'The program ends its UI thread's loop by a quit message to a window of Mono's that the first
+        'UI thread of the process owns, so a later one may stay; it would take the X events that the
+        'next test's UI thread waits for.
+        If Not UiThread.Join(1000) Then UiThread.Abort()
     End Sub
 End Class
