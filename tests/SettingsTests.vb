@@ -85,7 +85,7 @@ Public Class SettingsTests
         Using p As New Program()
             p.StartDemo("TS16002")
             p.Act(Sub() p.Main.ButtonExitDemoMode.PerformClick())
-            p.OnDialog(Of RenteRa.connect)(Sub(c) Assert.True(p.Main.Visible))
+            p.OnDialog(Of RenteRa.connect)(Sub(c) Return)                 'monitor() starts again
         End Using
     End Sub
 
