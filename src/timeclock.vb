@@ -1,16 +1,13 @@
 Namespace RenteRa
+''' <summary>
+''' Clock settings (TSEV1000): the clock data, read afresh as it opens, as rtc shows it.
+''' </summary>
 Public Class timeclock
+    Inherits rtc
 
-    ''' <summary>
-    ''' Reads the clock data afresh (LoadClockData) and shows its bytes as they came.
-    ''' </summary>
-    Private Sub timeclock_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        main.LoadClockData()
-        Dim s As String = ""
-        For i As Integer = 0 To 24
-            s = s & Format(i) & ": " & Format(Clockbuf(i)) & vbCrLf
-        Next
-        TextBoxClock.Text = s
+    Public Sub New()
+        Me.Name = "timeclock"
+        Me.Text = "Clock settings"
     End Sub
 
 End Class
