@@ -20,11 +20,7 @@ Partial Public Class main
     Private Sub TextBoxVoutSet_TextChanged(sender As Object, e As EventArgs) Handles TextBoxVoutSet.TextChanged
 
         If IgnoreChange Then Exit Sub
-
-        If DemoMode = False Then
-            ButtonSendSettings.Enabled = True
-            ButtonRefresh.Enabled = True
-        End If
+        TextBoxSetting_TextChanged(sender, e)
 
         If ComboBoxMode.SelectedIndex = 0 Then MovVout1 = TextBoxVoutSet.Text
         If ComboBoxMode.SelectedIndex = 1 Then MovVout2 = TextBoxVoutSet.Text
@@ -40,10 +36,7 @@ Partial Public Class main
 
         If IgnoreChange Then Exit Sub
         TextBoxBatteryFullyChargedVoltageBackup = Val(Replace(TextBoxBatteryFullyChargedVoltage.Text, ",", "."))
-        If DemoMode = False Then
-            ButtonSendSettings.Enabled = True
-            ButtonRefresh.Enabled = True
-        End If
+        TextBoxSetting_TextChanged(sender, e)
 
     End Sub
 
@@ -51,10 +44,7 @@ Partial Public Class main
 
         If IgnoreChange Then Exit Sub
         TextBoxVoutFloatBackup = Val(Replace(TextBoxVoutFloat.Text, ",", "."))
-        If DemoMode = False Then
-            ButtonSendSettings.Enabled = True
-            ButtonRefresh.Enabled = True
-        End If
+        TextBoxSetting_TextChanged(sender, e)
 
     End Sub
 
@@ -62,10 +52,7 @@ Partial Public Class main
 
         If IgnoreChange Then Exit Sub
         TextBoxIoutFloatBackup = Val(TextBoxIoutFloat.Text)
-        If DemoMode = False Then
-            ButtonSendSettings.Enabled = True
-            ButtonRefresh.Enabled = True
-        End If
+        TextBoxSetting_TextChanged(sender, e)
 
     End Sub
 
@@ -73,10 +60,7 @@ Partial Public Class main
 
         If IgnoreChange Then Exit Sub
         TextBoxDelayFloatBackup = Val(TextBoxDelayFloat.Text)
-        If DemoMode = False Then
-            ButtonSendSettings.Enabled = True
-            ButtonRefresh.Enabled = True
-        End If
+        TextBoxSetting_TextChanged(sender, e)
 
     End Sub
 
