@@ -1,5 +1,3 @@
-Imports System.IO.Ports
-
 Namespace RenteRa
 ''' <summary>
 ''' State shared by main, flash and the dialogs, and the serial link to the converter.

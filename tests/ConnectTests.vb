@@ -29,7 +29,7 @@ Public Class ConnectTests
     Public Sub APortWithoutConverterLeavesTheDialogOpen()
         Using p As New Program()
             p.Connect("/dev/ptmx")                                  'a new pseudo-terminal: no one answers
-            p.CloseMessage()
+            p.Answer("OK")
             Assert.False(p.Ask(Function() RenteRa.Connected))
             Assert.True(p.Ask(Function() p.FindForm(Of RenteRa.connect)().Visible))
         End Using

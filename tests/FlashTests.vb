@@ -22,14 +22,14 @@ Public Class FlashTests
             p.OnDialog(Of RenteRa.flash)(Sub(f) f.chkVer.Checked = True)
             Dim flash = p.FindForm(Of RenteRa.flash)()
             p.Act(Sub() flash.BeginInvoke(Sub() flash.cmdProg.PerformClick()))
-            ChooseFile(p, HexFile("tsc83v12"))
-            Answer(p, "OK")                                         'tsc83v12 is not compatible with TS16002
+            p.ChooseFile(HexFile("tsc83v12"))
+            p.Answer("OK")                                         'tsc83v12 is not compatible with TS16002
             p.WaitFor(Function() flash.txtT.Text = "Select a new firmware version...")
             Assert.Equal(Enumerable.Repeat(CByte(&HFF), 16), Memory(&H200, 16))
             p.Act(Sub() flash.BeginInvoke(Sub() flash.cmdProg.PerformClick()))
-            ChooseFile(p, HexFile("ts162v14"))
+            p.ChooseFile(HexFile("ts162v14"))
             p.Act(Sub() p.Main.ButtonReset.Enabled = False)         'LoadConfig enables it when it read the converter again
-            Answer(p, "Yes")                                        'Start programming ts162v14 ?
+            p.Answer("Yes")                                        'Start programming ts162v14 ?
             p.WaitFor(Function() Not flash.Visible AndAlso p.Main.ButtonReset.Enabled, 60)
             Assert.Equal(Program16, Memory(&H1F0, 48))
         End Using
@@ -45,8 +45,8 @@ Public Class FlashTests
                                            End Sub)
             p.WaitFor(Function() p.FindForm(Of RenteRa.flash)() IsNot Nothing)
             p.Act(Sub() p.FindForm(Of RenteRa.flash)().chkVer.Checked = True)
-            ChooseFile(p, HexFile("ts162v14"))
-            Answer(p, "Yes")                                        'Start programming ts162v14 ?
+            p.ChooseFile(HexFile("ts162v14"))
+            p.Answer("Yes")                                        'Start programming ts162v14 ?
             p.WaitFor(Function() p.FindForm(Of RenteRa.flash)() Is Nothing AndAlso p.FindForm(Of RenteRa.connect)() IsNot Nothing AndAlso p.FindForm(Of RenteRa.connect)().Visible, 60)
             Assert.Equal(Program16, Memory(&H1F0, 48))
             Assert.Equal("", p.Ask(Function() p.Main.ConnectMode))     'the next choice is not boot mode again
@@ -72,23 +72,5 @@ Public Class FlashTests
         End Using
         Return b
     End Function
-
-    ''' <summary>Types file into the open file dialog (Mono's own form) and clicks Open.</summary>
-    Shared Sub ChooseFile(p As Program, file As String)
-        Dim dialog As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
-        p.WaitFor(Function() dialog() IsNot Nothing)
-        p.Act(Sub()
-                  Dim d = dialog()
-                  d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                  d.BeginInvoke(Sub() d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick())    'may show a message
-              End Sub)
-    End Sub
-
-    ''' <summary>Waits for a message box and clicks its button named answer.</summary>
-    Shared Sub Answer(p As Program, answer As String)
-        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.Text = answer))
-        p.WaitFor(Function() box() IsNot Nothing)
-        p.Act(Sub() box().Controls.OfType(Of Button)().First(Function(b) b.Text = answer).PerformClick())
-    End Sub
 
 End Class

@@ -1,9 +1,8 @@
 Public Class HelpTests
 
-    ''' <summary>Raises a protected On... event method (MouseHover, Click) of a control of main.</summary>
+    ''' <summary>Raises an event (MouseHover, Click) of the control of main named name.</summary>
     Private Shared Sub Raise(p As Program, name As String, onEvent As String)
-        Dim c = p.Main.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p.Main)
-        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Program.Raise(p.Main.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p.Main), onEvent)
     End Sub
 
     <Fact>
@@ -74,7 +73,7 @@ Public Class HelpTests
                       p.Main.TextBoxOnderspanning.Text = "22"
                       p.Main.BeginInvoke(Sub() p.Main.TextBoxMaxStroom.Text = "30")   ' limit 28: a warning MsgBox
                   End Sub)
-            p.CloseMessage()
+            p.Answer("OK")
             p.WaitFor(Function() p.Main.TextBoxMaxStroom.BackColor <> Drawing.Color.Red)
             p.WaitFor(Function() p.Main.TextBoxMaxStroom.BackColor = Drawing.Color.Red)
             p.Act(Sub() p.Main.TextBoxMaxStroom.Text = "20")

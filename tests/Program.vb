@@ -1,5 +1,3 @@
-Imports System.Threading
-
 ''' <summary>
 ''' Runs TSConfig through its own start (My.MyApplication) on a UI thread of its own, and lets a
 ''' test act on its forms there.
@@ -84,11 +82,27 @@ Public Class Program
                                      End Sub)
     End Sub
 
-    ''' <summary>Waits for a message box (MsgBox) and closes it.</summary>
-    Public Sub CloseMessage()
-        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+    ''' <summary>Waits for a message box (MsgBox) and clicks its button named answer.</summary>
+    Public Sub Answer(answer As String)
+        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.Text = answer))
         WaitFor(Function() box() IsNot Nothing)
-        Act(Sub() box().Close())
+        Act(Sub() box().Controls.OfType(Of Button)().First(Function(b) b.Text = answer).PerformClick())
+    End Sub
+
+    ''' <summary>Types file into the open or save file dialog (Mono's own form) and accepts it.</summary>
+    Public Sub ChooseFile(file As String)
+        Dim dialog As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+        WaitFor(Function() dialog() IsNot Nothing)
+        Act(Sub()
+                Dim d = dialog()
+                d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                d.BeginInvoke(Sub() CType(d.AcceptButton, Button).PerformClick())     'may show a message
+            End Sub)
+    End Sub
+
+    ''' <summary>Raises an event of a control or tool strip item through its protected On... method.</summary>
+    Public Shared Sub Raise(item As Object, onEvent As String)
+        item.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item, {EventArgs.Empty})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

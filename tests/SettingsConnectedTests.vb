@@ -33,7 +33,7 @@ Public Class SettingsConnectedTests
 
     ''' <summary>Clicks c as the user does (a Label has no PerformClick); a dialog it opens may stay open.</summary>
     Private Shared Sub ClickOn(p As Program, c As Control)
-        p.Act(Sub() c.BeginInvoke(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})))
+        p.Act(Sub() c.BeginInvoke(Sub() Program.Raise(c, "OnClick")))
     End Sub
 
     <Theory>

@@ -1,16 +1,6 @@
 Public Class SettingsTests
 
     ''' <summary>Confirms path in the program's file dialog (Mono shows it as a form of its own).</summary>
-    Private Shared Sub OnFileDialog(p As Program, path As String)
-        Dim dialog = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
-        p.WaitFor(Function() dialog() IsNot Nothing)
-        p.Act(Sub()
-                  Dim f = dialog()
-                  f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                  CType(f.AcceptButton, Button).PerformClick()
-              End Sub)
-    End Sub
-
     ''' <summary>Opens the selection dialog from the Open button and runs action on it.</summary>
     Private Shared Sub OpenSelection(p As Program, action As Action(Of RenteRa.openselection))
         p.Act(Sub() p.Main.OpenToolStripButton.PerformClick())
@@ -63,7 +53,7 @@ Public Class SettingsTests
                       p.Main.CheckBoxNoise.Checked = True
                       p.Main.SaveToolStripButton.PerformClick()
                   End Sub)
-            OnFileDialog(p, file)
+            p.ChooseFile(file)
             p.WaitFor(Function() IO.File.Exists(file) AndAlso p.Main.SaveToolStripButton.Enabled)
             p.Act(Sub()
                       p.Main.TextBoxVoutSet.Text = "20"
@@ -74,7 +64,7 @@ Public Class SettingsTests
                                  f.RadioButton3.Checked = True
                                  f.ButtonOK.PerformClick()
                              End Sub)
-            OnFileDialog(p, file)
+            p.ChooseFile(file)
             p.WaitFor(Function() p.Main.TextBoxVoutSet.Text = "13.9" AndAlso p.Main.TextBoxVoutFloat.Text = "13.1" AndAlso p.Main.CheckBoxNoise.Checked)
         End Using
         IO.File.Delete(file)
