@@ -288,6 +288,7 @@ Partial Public Class flash
                         If CommS(6, 0, 200, Chr(0) + Chr(0) + Chr(0) + Chr(0) + Chr(0) + Chr(0)) = True Then
                         End If
                         main.Wacht(100)
+                        If main.SerPort.IsOpen Then main.SerPort.DiscardInBuffer()     'the rest of a wrong answer before
                         txtT.Text = txtT.Text + vbCrLf + "Bootloader read version number of attempts: " + Format(3 - BookByte, "") + ". "
                         If CommS(6, 4, 200, ChrW(&HF) + ChrW(&HF) + ChrW(0) + ChrW(2) + ChrW(&HFE) + ChrW(4)) = True Then
                             If Recbuf(2) = 0 Then
@@ -329,12 +330,11 @@ Partial Public Class flash
 
                                 Exit Do
                             End If
-                        Else
-                            BookByte -= 1
-                            If BookByte = 0 Then
-                                MsgBox("Bootloader doesn't respond (read version).", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
-                                Exit Do
-                            End If
+                        End If
+                        BookByte -= 1           'no answer, or not the right one
+                        If BookByte = 0 Then
+                            MsgBox("Bootloader doesn't respond (read version).", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
+                            Exit Do
                         End If
                         SkipTimeoutMessage = False
                     Loop
@@ -646,12 +646,14 @@ Partial Public Class flash
 
             End If
 
-        Catch
+        Catch ex As Exception
             IgnoreTimeOut = False
+            Me.Enabled = True
             cmdProg.Enabled = True
             cmdSluiten.Enabled = True
             chkVer.Enabled = True
             ProgBusy = False
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Firmware update")
         End Try
 
     End Sub
@@ -696,7 +698,7 @@ Partial Public Class flash
                     main.Wacht(100) 'Wacht 0.1 sec
 
                     ExecuteProgram = False 'Alles gereed
-
+ProgramAgain:
                     If LoadEraseProgram() Then
                         If chkVer.Checked Then
                             IgnoreReceivedBytes = True
@@ -709,7 +711,7 @@ Partial Public Class flash
                                         If TaalIndex = 0 Then
                                             If MsgBox("Tijdens het controleren van het geheugen op het adres " + Hex(BytePositon) + " is een fout gevonden." + Chr(13) + "Wilt u opnieuw wissen, programmeren en controleren?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                                 txtT.Text = "Controlefout op adres: " + Hex(BytePositon) + "."
-                                                Exit For 'We willen geen volgende fouten zien
+                                                GoTo ProgramAgain 'We willen geen volgende fouten zien
                                             Else
                                                 If MsgBox("Het nieuw geprogrammeerde programma bevat mogelijk een fout." + Chr(13) + "Wilt u het nieuwe programma toch starten?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                                     txtT.Text = "Usermode gestart na controlefout."
@@ -722,7 +724,7 @@ Partial Public Class flash
                                         ElseIf TaalIndex = 1 Then
                                             If MsgBox("During memory check at address " + Hex(BytePositon) + " an error is found." + Chr(13) + "Do you wish to erase, program and check again?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                                 txtT.Text = "Check error at address: " + Hex(BytePositon) + "."
-                                                Exit For 'We willen geen volgende fouten zien
+                                                GoTo ProgramAgain 'We willen geen volgende fouten zien
                                             Else
                                                 If MsgBox("The new software possibly contains an error." + Chr(13) + "Do you still want to execute the code?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                                     txtT.Text = "User mode started after check error."
@@ -746,6 +748,7 @@ Partial Public Class flash
                                 ElseIf TaalIndex = 1 Then
                                     txtT.Text = txtT.Text + vbCrLf + "Check error."
                                 End If
+                                Return False
                             End If
                         Else
                             If TaalIndex = 0 Then
@@ -881,7 +884,7 @@ StartUserProgram:
                                     If MsgBox("Tijdens het controleren van het geheugen op het adres " + Hex(BytePositon) + " is een fout gevonden." + Chr(13) + "Wilt u opnieuw wissen, programmeren en controleren?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                         txtT.Text = "Controlefout op adres: " + Hex(BytePositon) + "."
                                         Reset_Bootmode()
-                                        Exit For 'We willen geen volgende fouten zien
+                                        Continue Do 'We willen geen volgende fouten zien
                                     Else
                                         If MsgBox("Het nieuw geprogrammeerde programma bevat mogelijk een fout." + Chr(13) + "Wilt u het nieuwe programma toch starten?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                             txtT.Text = "Usermode gestart na controlefout."
@@ -895,7 +898,7 @@ StartUserProgram:
                                     If MsgBox("During the memory check at address " + Hex(BytePositon) + " an error is found." + Chr(13) + "Do you wish to erase, program and check again?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                         txtT.Text = "Check error at address: " + Hex(BytePositon) + "."
                                         Reset_Bootmode()
-                                        Exit For 'We willen geen volgende fouten zien
+                                        Continue Do 'We willen geen volgende fouten zien
                                     Else
                                         If MsgBox("The new software possibly contains an error." + Chr(13) + "Do you still want to execute the code?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Software update") = MsgBoxResult.Yes Then
                                             txtT.Text = "User mode started after check error."
@@ -914,6 +917,8 @@ StartUserProgram:
                             txtT.Text = txtT.Text + vbCrLf + "Erasing, programming and checking ready."
                         End If
                         Exit Do
+                    Else
+                        Return False
                     End If
                 Else
                     If TaalIndex = 0 Then
@@ -1015,6 +1020,8 @@ StartUserProgram:
                         End If
                     End If
                 End If
+            Else
+                Return False
             End If
             If Not Go Then Exit Do 'Succes
         Loop
@@ -1550,7 +1557,7 @@ StartUserProgram:
                 Dim txt As String = LineInput(1)
                 SendString = SendString + txt
             End While
-            HEXstring = SendString
+            HEXstring = UCase(SendString)
 
             FileClose(1)
 
@@ -1608,6 +1615,7 @@ StartUserProgram:
                             LoadHEXfile = False
                             txtT.Text = txtT.Text + "Error in LoadHEXfile, program not aborted."
                         End If
+                        Exit Function
                     End If
 
                     ProgressBar1.Value = Regelteller

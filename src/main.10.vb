@@ -476,7 +476,7 @@ Partial Public Class main
                     End If
 
                     If ConverterType = "TS100" Then
-                        LabelIuit.Text = Format(IoutTemp, "0.0")
+                        LabelIuit.Text = Format(Iuit, "0.0")
                         LabelIin.Text = Format(IinTemp, "0.0")
                     End If
 

@@ -13,10 +13,12 @@ Partial Public Class main
         ' handler again.
         If Val(TextBoxTProtectTemp1.Text) < -128 Then
             TextBoxTProtectTemp1.Text = "-128"
+            Exit Sub                    'the clamped value went through this handler
         End If
         ' Keeps the value within -128..127, the range of a signed 8-bit number.
         If Val(TextBoxTProtectTemp1.Text) > 127 Then
             TextBoxTProtectTemp1.Text = "127"
+            Exit Sub
         End If
 
         If CheckBoxTProtect.Checked Then
@@ -42,9 +44,11 @@ Partial Public Class main
 
         If Val(TextBoxTProtectTemp2.Text) < -128 Then
             TextBoxTProtectTemp2.Text = "-128"
+            Exit Sub
         End If
         If Val(TextBoxTProtectTemp2.Text) > 127 Then
             TextBoxTProtectTemp2.Text = "127"
+            Exit Sub
         End If
 
         If CheckBoxTProtect.Checked Then

@@ -254,6 +254,7 @@ Partial Public Class main
                 'TXD commandos zonder verificatie, altijd andere commando's gebruiken! Bevat waarschijnlijk andere trimtijd.
                 'Do not use the boot mode comm protocol, as it will not work. The TXD protocol should be used.
                 Do
+                    ExitLoop = False                'each try sends all settings again
                     Wacht(100)      'Pauze to give converter time to respond to previous command.
                     commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                     If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(47) & ChrW(0)) = True Then
@@ -407,7 +408,7 @@ Partial Public Class main
                         vin = Val(temptext)
                         If vin < 0 Then
                             TextBoxPin2Inschakeldrempel.Text = "0"
-                            vin = 10
+                            vin = 0
                         End If
 
                         If vin > 30 Then
@@ -505,7 +506,7 @@ Partial Public Class main
                             vin = Val(temptext)
                             If vin < 0 Then
                                 TextBoxPin2Inschakeldrempel.Text = "0"
-                                vin = 10
+                                vin = 0
                             End If
 
                             If vin > 30 Then
@@ -953,12 +954,12 @@ Partial Public Class main
                         vin = Val(temptext)
                         If vin < 9 Then
                             TextBoxLEDGeel.Text = "9"
-                            vin = 10
+                            vin = 9
                         End If
 
                         If vin > 29 Then
                             TextBoxLEDGeel.Text = "29"
-                            vin = 30
+                            vin = 29
                         End If
                         If ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS16002" Then
 
@@ -1146,7 +1147,7 @@ Partial Public Class main
                             vin = Val(temptext)
                             If vin < 0 Then
                                 TextBoxVProtectVoltage.Text = "0"
-                                vin = 10
+                                vin = 0
                             End If
 
                             If vin > 30 Then

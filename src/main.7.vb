@@ -864,7 +864,7 @@ Partial Public Class main
 
                 End If
             Case 3
-                ' Any exception from here to End Try ends the file load without a message.
+                ' Any exception from here to End Try ends the file load with a message.
                 ' Controls already written from the file keep their new values.
                 Try
                     Call Wacht(500)
@@ -916,7 +916,7 @@ Partial Public Class main
 
                                     p1 = lh + 2
                                 Loop While p1 + 2 <= l
-                                pl = ps
+                                pl = ps - 2                 'less the header line and the empty line dropped below
                                 ps = 0
                                 p1 = 1
                                 p2 = InStr(p1, hstr, vbCrLf)
@@ -948,8 +948,9 @@ Partial Public Class main
                                     ' "0.2". Names are compared exactly: a name with different
                                     ' case or extra spaces matches nothing and is skipped.
                                     lh = InStr(p1, hstr, "=")
+                                    If lh = 0 Or lh > p2 Then lh = p2       'a line without "=" sets nothing
                                     Setting = Mid(hstr, p1, lh - p1)
-                                    Value = Mid(hstr, lh + 1, p2 - (lh + 1))
+                                    Value = Mid(hstr, lh + 1, Math.Max(p2 - (lh + 1), 0))
                                     ' Writing a different text first makes the second assignment
                                     ' always change the box. Its change handling therefore runs
                                     ' even when the file holds the value already shown.
@@ -1041,7 +1042,7 @@ Partial Public Class main
 
                                     ' Skips the CRLF to reach the start of the next line.
                                     p1 = p2 + 2
-                                Loop While ps <> pl
+                                Loop While ps < pl
                             Else
                                 ' When the marker text is absent, the controls are left untouched.
                                 MsgBox("The selected file Is Not a converter settings file.", MsgBoxStyle.Information)
@@ -1051,7 +1052,7 @@ Partial Public Class main
                         End If
                     End If
                 Catch ex As Exception
-
+                    MsgBox("The selected file could not be read completely.", MsgBoxStyle.Information)
                 End Try
                 ' This runs whether the dialog was confirmed, cancelled or the load failed.
                 GroupBoxMonitor.Focus()

@@ -7,6 +7,7 @@ Public Class Program
 
     Private ReadOnly UiThread As Thread
     Private Failure As Exception
+    Private ReadOnly Stale As List(Of Form) = Application.OpenForms.OfType(Of Form)().ToList()  'boxes an earlier program left
     Public ReadOnly Property Main As RenteRa.main
 
     Public Sub New()
@@ -84,14 +85,14 @@ Public Class Program
 
     ''' <summary>Waits for a message box (MsgBox) and clicks its button named answer.</summary>
     Public Sub Answer(answer As String)
-        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.Text = answer))
+        Dim box As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso Not Stale.Contains(f) AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.Text = answer))
         WaitFor(Function() box() IsNot Nothing)
         Act(Sub() box().Controls.OfType(Of Button)().First(Function(b) b.Text = answer).PerformClick())
     End Sub
 
     ''' <summary>Types file into the open or save file dialog (Mono's own form) and accepts it.</summary>
     Public Sub ChooseFile(file As String)
-        Dim dialog As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+        Dim dialog As Func(Of Form) = Function() Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso Not Stale.Contains(f))
         WaitFor(Function() dialog() IsNot Nothing)
         Act(Sub()
                 Dim d = dialog()

@@ -43,6 +43,7 @@ Public Class SettingsConnectedTests
         Dim sent = {"13.8", "30", "13.90", "13.20", "7", "45"}
         Using s As New StandIn(converterType), p = Connect(s)
             SetValues(p, sent)
+            s.Send("fail 2 2")                                     'the first try loses its first two writes
             Send(p)
             SetValues(p, {"12", "20", "12", "12", "2", "10"})
             p.Act(Sub() p.Main.ButtonRefresh.PerformClick())

@@ -8,6 +8,10 @@
 ''' --boot (the firmware sits in its bootloader), the bootloader frames over a 64 KB program
 ''' memory. --memory=FILE keeps FILE equal to that program memory (65536 bytes).
 ''' Lines on its input set what it measures: "vin 13.2" (input voltage), "iout 5" (load current).
+''' "fail K [N]" answers the next N (default 1) commands K (hex) wrongly, as a faulty link or
+''' device would: an application command (FE K) and a bootloader read frame (kind 1) get no
+''' answer, a version request (kind 0) answers status 1, a write frame (kind 2) stores its first
+''' byte inverted.
 ''' End of input (Ctrl-D) or Ctrl-C ends it.
 ''' </summary>
 Module Converter
@@ -28,6 +32,7 @@ Module Converter
     Dim Vin As Double = 12.8
     Dim Iload As Double = 10
     Dim Limit As Byte               'active current limit (FE D6 sets it, a restart resets it)
+    ReadOnly Fail As New Dictionary(Of Byte, Integer)  'command or frame kind -> how many to answer wrongly
     ReadOnly Firmware As New Dictionary(Of String, String) From {{"TS16002", "ts162v13"}, {"TS800C3", "tsc83v12"}, {"TS800C", "tsc08v15"}}
 
     Sub Main(args() As String)
@@ -66,8 +71,22 @@ Module Converter
             Dim w = line.Split(" "c)
             If w(0) = "vin" Then Vin = Val(w(1))
             If w(0) = "iout" Then Iload = Val(w(1))
+            If w(0) = "fail" Then
+                SyncLock Fail
+                    Fail(Convert.ToByte(w(1), 16)) = If(w.Length > 2, CInt(w(2)), 1)
+                End SyncLock
+            End If
         Loop
     End Sub
+
+    ''' <summary>True, and one fewer left, while "fail k" has commands or frames k to answer wrongly.</summary>
+    Function Failing(k As Byte) As Boolean
+        SyncLock Fail
+            If Not Fail.ContainsKey(k) OrElse Fail(k) = 0 Then Return False
+            Fail(k) -= 1
+            Return True
+        End SyncLock
+    End Function
 
     Sub Quit()
         SyncLock Firmware
@@ -166,6 +185,7 @@ Module Converter
         If b = 2 And InPos = 1 Then Send(2) : Mode = "user" : Return
         If b <> &HFE Then Return
         Dim c = NextByte()
+        If Failing(c) Then c = 0                    'no command 00: dropped unanswered
         Select Case c
             Case &H20 : Send(Text.Encoding.ASCII.GetBytes(Firmware(Typ)))
             Case &H11
@@ -262,14 +282,16 @@ Module Converter
                 If n = 0 Then
                     If Eeprom(255) = 0 Then Mode = "app"        'start the program
                 Else
-                    Frame(0, 2, 0, 1)                           'bootloader version 1.0
+                    Frame(If(Failing(0), 1, 0), 2, 0, 1)        'bootloader version 1.0
                 End If
             Case 1
+                If Failing(1) Then Return
                 Dim r As New List(Of Byte) From {1, n, f(2), f(3), 0}
                 r.AddRange(Bytes(Flash, a, n))
                 Frame(r.ToArray())
             Case 2
                 f.CopyTo(5, Flash, a, n * 8)
+                If Failing(2) Then Flash(a) = Flash(a) Xor &HFF
                 Save(a, n * 8)
                 Frame(2)
             Case 3
