@@ -288,7 +288,7 @@ Partial Public Class flash
                         If CommS(6, 0, 200, Chr(0) + Chr(0) + Chr(0) + Chr(0) + Chr(0) + Chr(0)) = True Then
                         End If
                         main.Wacht(100)
-                        If main.SerPort.IsOpen Then main.SerPort.DiscardInBuffer()     'the rest of a wrong answer before
+                        If main.SerPort.IsOpen Then main.SerPort.DiscardInBuffer()     'what a wrong answer before left in the port
                         txtT.Text = txtT.Text + vbCrLf + "Bootloader read version number of attempts: " + Format(3 - BookByte, "") + ". "
                         If CommS(6, 4, 200, ChrW(&HF) + ChrW(&HF) + ChrW(0) + ChrW(2) + ChrW(&HFE) + ChrW(4)) = True Then
                             If Recbuf(2) = 0 Then

@@ -248,7 +248,6 @@ Partial Public Class main
                 LabelGeel.BackColor = Me.BackColor
                 LabelRood.BackColor = Me.BackColor
 
-                ExitLoop = False
                 commTimeout = 0
                 commRetry = 3
                 'TXD commandos zonder verificatie, altijd andere commando's gebruiken! Bevat waarschijnlijk andere trimtijd.

@@ -7,7 +7,7 @@ Public Class Program
 
     Private ReadOnly UiThread As Thread
     Private Failure As Exception
-    Private ReadOnly Stale As List(Of Form) = Application.OpenForms.OfType(Of Form)().ToList()  'boxes an earlier program left
+    Private ReadOnly Stale As List(Of Form) = Application.OpenForms.OfType(Of Form)().ToList()  'forms an earlier program left open
     Public ReadOnly Property Main As RenteRa.main
 
     Public Sub New()
