@@ -2,7 +2,7 @@ Namespace RenteRa
 Partial Public Class main
     Inherits System.Windows.Forms.Form
 
-    ' The buttons only raise a request; monitor() (main.6) does the job when it sees the flag.
+    ' The buttons only raise a request; monitor() does the job when it sees the flag.
 
     Private Sub ButtonSendSettings_Click(sender As Object, e As EventArgs) Handles ButtonSendSettings.Click
         RequestSendSettings = True
@@ -18,6 +18,10 @@ Partial Public Class main
 
     Private Sub ButtonExitDemoMode_Click(sender As Object, e As EventArgs) Handles ButtonExitDemoMode.Click
         ExitDemoMode = True             'DemoMode stays True, so monitor() starts again with the connect dialog
+    End Sub
+
+    Private Sub ToolStripStatusSoftwareversie_Click(sender As Object, e As EventArgs) Handles ToolStripStatusSoftwareversie.Click
+        RequestFirmwareUpdate = True
     End Sub
 
     Private Sub ButtonRead_Click(sender As Object, e As EventArgs) Handles ButtonRead.Click
