@@ -461,7 +461,7 @@ Partial Public Class main
                                         spVin = (65.1264 * vin / 2.048)
                                     End If
                                 End If
-                                vh = CByte(spVin)
+                                vh = spVin
                                 commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                                 If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(71) & ChrW(vh)) = True Then
                                     Wacht(trimDelay)
@@ -759,8 +759,8 @@ Partial Public Class main
                                 Wacht(trimDelay)
                                 vout = vout - ((VoutCorrectie) / 1000) * vout      'Correct for PCB specific deviation
                                 dacwaarde = vout * 0.0636 / 2.048 * 1024
-                                vh = CType(dacwaarde \ 256, Byte)
-                                vl = CType(dacwaarde - vh * 256, Byte)
+                                vh = dacwaarde \ 256
+                                vl = dacwaarde - vh * 256
                                 commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                                 If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(63) & ChrW(vh)) = True Then
                                     Wacht(trimDelay)
@@ -802,12 +802,12 @@ Partial Public Class main
                         End If
                         vin = vin - ((VinCorrectie) / 1000) * vin           'Correct for deviation in hardware
                         If ConverterType = "TS1600" Or ConverterType = "TS16002" Or ConverterType = "TS800C2" Or ConverterType = "TS800C3" Or ConverterType = "TS4002" Or ConverterType = "TS100" Then
-                            spVin = CInt(65.1264 * vin / 2)
+                            spVin = 65.1264 * vin / 2
                         Else
                             If ConverterType = "TSEV1000" Then
                                 spVin = (133.565 * vin / 2)
                             Else
-                                spVin = CInt(65.1264 * vin / 2.048)
+                                spVin = 65.1264 * vin / 2.048
                             End If
                         End If
                         vh = spVin \ 256
@@ -848,15 +848,15 @@ Partial Public Class main
                             vin = 1.5
                         End If
                         If ConverterType = "TS1600" Or ConverterType = "TS16002" Or ConverterType = "TS800C2" Or ConverterType = "TS800C3" Or ConverterType = "TS4002" Or ConverterType = "TS100" Then
-                            spVin = CInt(65.1264 * vin / 2)
+                            spVin = 65.1264 * vin / 2
                         Else
                             If ConverterType = "TSEV1000" Then
                                 spVin = (133.565 * vin / 2)
                             Else
-                                spVin = CInt(65.1264 * vin / 2.048)
+                                spVin = 65.1264 * vin / 2.048
                             End If
                         End If
-                        vh = CByte(spVin)
+                        vh = spVin
                         commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                         If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(57) & ChrW(vh)) = True Then
                             Wacht(trimDelay)
@@ -916,15 +916,15 @@ Partial Public Class main
                         End If
                         If ConverterType = "TS1600" Or ConverterType = "TS16002" Or ConverterType = "TS800C2" Or ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS4002" Or ConverterType = "TS100" Then
                             If ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS16002" Then
-                                spVin = CInt((vin / SpFactor))
+                                spVin = vin / SpFactor
                             Else
-                                spVin = CInt(65.1264 * vin / 2)
+                                spVin = 65.1264 * vin / 2
                             End If
                         Else
-                            spVin = CInt(65.1264 * vin / 2.048)
+                            spVin = 65.1264 * vin / 2.048
                         End If
-                        vh = CByte(spVin \ 256)
-                        vl = CByte(spVin - vh * 256)
+                        vh = spVin \ 256
+                        vl = spVin - vh * 256
                         commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                         If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(58) & ChrW(vh)) = True Then
                             Wacht(trimDelay)
@@ -967,15 +967,15 @@ Partial Public Class main
                         End If
                         If ConverterType = "TS1600" Or ConverterType = "TS16002" Or ConverterType = "TS800C2" Or ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS4002" Or ConverterType = "TS100" Then
                             If ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS16002" Then
-                                spVin = CInt((vin / SpFactor))
+                                spVin = vin / SpFactor
                             Else
-                                spVin = CInt(65.1264 * vin / 2)
+                                spVin = 65.1264 * vin / 2
                             End If
                         Else
-                            spVin = CInt(65.1264 * vin / 2.048)
+                            spVin = 65.1264 * vin / 2.048
                         End If
-                        vh = CByte(spVin \ 256)
-                        vl = CByte(spVin - vh * 256)
+                        vh = spVin \ 256
+                        vl = spVin - vh * 256
                         commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                         If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(60) & ChrW(vh)) = True Then
                             Wacht(trimDelay)
@@ -1063,15 +1063,15 @@ Partial Public Class main
                                 vin = 2
                             End If
                             If ConverterType = "TS1600" Or ConverterType = "TS16002" Or ConverterType = "TS800C2" Or ConverterType = "TS800C3" Or ConverterType = "TS4002" Or ConverterType = "TS100" Then
-                                spVin = CInt(65.1264 * vin / 2)
+                                spVin = 65.1264 * vin / 2
                             Else
                                 If ConverterType = "TSEV1000" Then
                                     spVin = (133.565 * vin / 2)
                                 Else
-                                    spVin = CInt(65.1264 * vin / 2.048)
+                                    spVin = 65.1264 * vin / 2.048
                                 End If
                             End If
-                            vh = CByte(spVin)
+                            vh = spVin
                             commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                             If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(98) & ChrW(vh)) = True Then
                                 Wacht(trimDelay)
@@ -1160,15 +1160,15 @@ Partial Public Class main
                             End If
                             If ConverterType = "TS1600" Or ConverterType = "TS16002" Or ConverterType = "TS800C2" Or ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS4002" Or ConverterType = "TS100" Then
                                 If ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS16002" Then
-                                    spVin = CInt((vin / SpFactor))
+                                    spVin = vin / SpFactor
                                 Else
-                                    spVin = CInt(65.1264 * vin / 2)
+                                    spVin = 65.1264 * vin / 2
                                 End If
                             Else
-                                spVin = CInt(65.1264 * vin / 2.048)
+                                spVin = 65.1264 * vin / 2.048
                             End If
-                            vh = CByte(spVin \ 256)
-                            vl = CByte(spVin - vh * 256)
+                            vh = spVin \ 256
+                            vl = spVin - vh * 256
                             commTimeout = commTimeout + 1   'Set current Comm timeout, to check is to much time is wasted while programming.
                             If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(99) & ChrW(vh)) = True Then
                                 Wacht(trimDelay)
@@ -1227,8 +1227,8 @@ Partial Public Class main
                             End If
                             If spanningverschil > 2 Then MsgBox("The difference between the output voltage (setting 20) and the fully charged voltage (setting 91) is more than recommended." & Chr(13) & "Please check these values and change them if needed." & Chr(13) & Chr(13) & "Programming will be continued anyway.", MsgBoxStyle.Information)
                             dacwaarde = vin / SpFactor
-                            vh = CByte(dacwaarde \ 256)
-                            vl = CByte(dacwaarde - vh * 256)
+                            vh = dacwaarde \ 256
+                            vl = dacwaarde - vh * 256
                             If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(128) & ChrW(vh)) = True Then
                                 Wacht(trimDelay)
                                 If CommS(5, ad, 100, "þ" & ChrW(buf6) & ChrW(31) & ChrW(129) & ChrW(vl)) = True Then
@@ -1325,8 +1325,8 @@ Partial Public Class main
                                 ExitLoop = True
                             End If
                             dacwaarde = vin / SpFactor
-                            vh = CByte(dacwaarde \ 256)
-                            vl = CByte(dacwaarde - vh * 256)
+                            vh = dacwaarde \ 256
+                            vl = dacwaarde - vh * 256
                             If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(134) & ChrW(vh)) = True Then
                                 Wacht(trimDelay)
                                 If CommS(5, 1, 100, "þ" & ChrW(2) & ChrW(31) & ChrW(135) & ChrW(vl)) = True Then
