@@ -35,7 +35,7 @@ Public Class connect
             Catch
                 Continue For
             End Try
-            If CommS(2, 8, 300, ChrW(&HFE) & ChrW(&H20)) Then
+            If CommS(2, 8, 300, ChrW(ModelAddress) & ChrW(&H20)) Then
                 For Each t In FirmwareTypes
                     If StringUitRecBuf(0, 8).StartsWith(t.Key) Then
                         If t.Key.StartsWith("ts4") Then TS4002type = t.Value

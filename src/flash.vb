@@ -689,7 +689,7 @@ Partial Public Class flash
                     main.Wacht(300)
                     BaudRateValue = 230400
 
-                    main.SerPort.BaudRate = 230400
+                    main.SerPort.BaudRate = BaudRateValue
                     If TaalIndex = 0 Then
                         txtT.Text = txtT.Text + vbCrLf + "Programmeer snelheid: " + CStr(main.SerPort.BaudRate) + " baud."
                     ElseIf TaalIndex = 1 Then
@@ -827,7 +827,7 @@ StartUserProgram:
         BaudRateValue = 230400
 
         'Nieuwe baudrate opzetten
-        main.SerPort.BaudRate = 230400
+        main.SerPort.BaudRate = BaudRateValue
         Application.DoEvents()
 
         'Bootloader-versienummer uitlezen////////////////////////////////////////

@@ -7,7 +7,7 @@ Partial Public Class main
 
         ' Holds 26 bytes (indices 0 to 25); only 0 to 24 get filled.
         Clockbuf = New Byte(25) {}
-        If CommS(5, 25, 200, Chr(&HFE) & Chr(19) & Chr(0) & Chr(&H20) & Chr(&H19)) Then
+        If CommS(5, 25, 200, Chr(ModelAddress) & Chr(19) & Chr(0) & Chr(&H20) & Chr(&H19)) Then
             For i = 0 To 24
                 Clockbuf(i) = Recbuf(i)
             Next

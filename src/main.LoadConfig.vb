@@ -54,12 +54,12 @@ Partial Public Class main
             NumModelVar = 54 'Aantal uit te lezen settings
 
             If ConverterType = "TS800C3" Or ConverterType = "TSEV1000" Or ConverterType = "TS16002" Then  'lees softwareversie datum
-                If CommS(5, 8, 1000, ChrW(&HFE) & ChrW(&H11) & ChrW(0) & ChrW(&HD0) & ChrW(8)) Then    'lees softwareversie datum
+                If CommS(5, 8, 1000, ChrW(ModelAddress) & ChrW(&H11) & ChrW(0) & ChrW(&HD0) & ChrW(8)) Then    'lees softwareversie datum
                     softwareversiedatum = SoftwareVersieDatumUitRecBuf()
                 End If
             End If
 
-            If CommS(2, 8, 200, ChrW(&HFE) & ChrW(&H20)) Then    'lees softwareversienummer
+            If CommS(2, 8, 200, ChrW(ModelAddress) & ChrW(&H20)) Then    'lees softwareversienummer
                 softwareversie = StringUitRecBuf(0, 8)
                 ToolStripStatusSoftwareversie.Text = softwareversie     'versienummer tonen
 
@@ -509,7 +509,7 @@ Partial Public Class main
 
                 Wacht(20)
 
-                If CommS(5, NumModelVar, 1000, ChrW(&HFE) & ChrW(&H11) & ChrW(&H1F) & ChrW(&H2A) & ChrW(NumModelVar)) Then    'lees settings
+                If CommS(5, NumModelVar, 1000, ChrW(ModelAddress) & ChrW(&H11) & ChrW(&H1F) & ChrW(&H2A) & ChrW(NumModelVar)) Then    'lees settings
 
                     TextBoxOnOffInputVoltage.Text = ""
                     TextBoxOnOffInputHys.Text = ""
