@@ -1335,7 +1335,7 @@ StartUserProgram:
         Dim mlb As Long
         Dim mhb As Long
         Dim mlen As Long
-        Dim BytePositon As Long
+        Dim Checksum As Long
         Dim BytePositonHelp As Long
 
         Try
@@ -1415,7 +1415,7 @@ StartUserProgram:
                 ProgressBar1.Value = pnn
                 MP(pnn, 1) = ChrW(&HF) + ChrW(&HF) + ChrW(2) + ChrW(2) 'string met schrijfcommando en data
 
-                BytePositon = 4
+                Checksum = 4
                 NumberWritten = 4
                 mlen = laagsteadres + (pnn - 1) * 16
                 'Toon het adres
@@ -1435,7 +1435,7 @@ StartUserProgram:
                     ECS = ChrW(lowbyte)
                     NumberWritten = NumberWritten + 1
                 End If
-                BytePositon = BytePositon + lowbyte
+                Checksum = Checksum + lowbyte
                 MP(pnn, 1) = MP(pnn, 1) + ECS
                 If HB1 = 4 Then
                     ECS1 = Chr(5) + ChrW(HB1)
@@ -1450,7 +1450,7 @@ StartUserProgram:
                     ECS1 = ChrW(HB1)
                     NumberWritten = NumberWritten + 1
                 End If
-                BytePositon = BytePositon + HB1
+                Checksum = Checksum + HB1
                 MP(pnn, 1) = MP(pnn, 1) + ECS1
 
                 'Toon de data na 3 bytes
@@ -1473,23 +1473,23 @@ StartUserProgram:
                         ECS2 = ChrW(HB2)
                         NumberWritten = NumberWritten + 1
                     End If
-                    BytePositon = BytePositon + HB2
+                    Checksum = Checksum + HB2
                     MP(pnn, 1) = MP(pnn, 1) + ECS2
                 Next BytePositonHelp
 
-                BytePositon = BytePositon And &HFF
-                BytePositon = -(BytePositon) And &HFF
-                If BytePositon = 4 Then
-                    MP(pnn, 1) = MP(pnn, 1) + Chr(5) + ChrW(BytePositon)
+                Checksum = Checksum And &HFF
+                Checksum = -(Checksum) And &HFF
+                If Checksum = 4 Then
+                    MP(pnn, 1) = MP(pnn, 1) + Chr(5) + ChrW(Checksum)
                     NumberWritten = NumberWritten + 2
-                ElseIf BytePositon = 5 Then
-                    MP(pnn, 1) = MP(pnn, 1) + Chr(5) + ChrW(BytePositon)
+                ElseIf Checksum = 5 Then
+                    MP(pnn, 1) = MP(pnn, 1) + Chr(5) + ChrW(Checksum)
                     NumberWritten = NumberWritten + 2
-                ElseIf BytePositon = 15 Then
-                    MP(pnn, 1) = MP(pnn, 1) + Chr(5) + ChrW(BytePositon)
+                ElseIf Checksum = 15 Then
+                    MP(pnn, 1) = MP(pnn, 1) + Chr(5) + ChrW(Checksum)
                     NumberWritten = NumberWritten + 2
                 Else
-                    MP(pnn, 1) = MP(pnn, 1) + ChrW(BytePositon)
+                    MP(pnn, 1) = MP(pnn, 1) + ChrW(Checksum)
                     NumberWritten = NumberWritten + 1
                 End If
 
@@ -1554,8 +1554,7 @@ StartUserProgram:
 
             SendString = ""
             While Not EOF(1)
-                Dim txt As String = LineInput(1)
-                SendString = SendString + txt
+                SendString = SendString + LineInput(1)
             End While
             HEXstring = UCase(SendString)
 
@@ -1675,8 +1674,8 @@ StartUserProgram:
         Dim RegelByte As Byte
         Dim AantalBytes As Byte
         Dim NumberWritten As Byte
-        Dim Time_Last As Integer
-        Dim Time_Now As Object
+        Dim BytesLast As Integer
+        Dim BytesNow As Object
         Dim pnn As Object
         Dim BytePositon As Object
         Dim SendString As String
@@ -1797,17 +1796,17 @@ StartUserProgram:
             TimComm.Enabled = True
             TimComm.Start()
             'Response wachten
-            Time_Last = 0
+            BytesLast = 0
             Do
                 Application.DoEvents()
-                Time_Now = main.SerPort.BytesToRead
-                If Time_Now > Time_Last Then
-                    Time_Last = Time_Now
+                BytesNow = main.SerPort.BytesToRead
+                If BytesNow > BytesLast Then
+                    BytesLast = BytesNow
                     timCommTeller = 0
                 End If
                 If timCommTeller > 2 Then Exit Do 'Geen data meer
             Loop
-            If Time_Now = 0 Then 'Geen data ontvangen
+            If BytesNow = 0 Then 'Geen data ontvangen
                 If TaalIndex = 0 Then
                     If MsgBox("Tijdens het controleren van het geheugen op het adres vanaf " + Hex(HB1 * &H100 + HB2) + " is geen data ontvangen." + Chr(13) + "Wilt u de fout negeren en doorgaan?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Firmware update") = MsgBoxResult.Yes Then
                     Else
@@ -1854,7 +1853,7 @@ StartUserProgram:
 
             RegelByte = 0
             BytePositon = bytenum
-            Do Until BytePositon = Time_Now - 1
+            Do Until BytePositon = BytesNow - 1
                 If membuf(BytePositon) = 5 Then
                     BytePositon = BytePositon + 1
                 Else

@@ -11,25 +11,19 @@ Partial Public Class main
         'copy data received from serial port to apropriate variables
         Dim result As Boolean
         Dim Recv_Length As Byte
-        Dim DataBits As Byte
+        Dim ByteNr As Byte
         Dim temp As Integer
         Dim IoutTemp, IinStatic, IoutStatic As Integer
         Dim IinTemp As Integer
-        Dim Iuit1 As Integer
+        Dim Nulcorrectie As Integer
         Dim Iin1VIMON As Double
         Dim Iuit As Double
         Dim Iin1ISMONcorr, Iin2ISMONcorr, Iin3ISMONcorr, Iin4ISMONcorr, Iin5ISMONcorr As Double
         Dim IinISDisplayTemp As Double
         Dim VoutDisplayTemp, VinDisplayTemp As Double
         Dim temperature1, temperature2, temperature3, temperature As SByte
-        Dim sDeviceInfo As String = ""
-        Dim MovModeNumber As Integer
-        Dim ImaxADC As Double
-        Dim IuitActive As Boolean = False
+        Dim IoutDisplay As Double
         Dim UinActive As Boolean = False
-        Dim IuitBlocked As Boolean = False
-        Dim UinBlocked As Boolean = False
-        Dim ModeDetected As Boolean = False
         Dim tempval As Boolean
 
         ' Without a connection nothing is sent and the labels are not touched.
@@ -288,32 +282,32 @@ Partial Public Class main
                         End If
                     End If
                 Else 'for 200/400/800
-                    Iuit1 = NulcorrectieUIT1
+                    Nulcorrectie = NulcorrectieUIT1
                     If ConverterType = "TS800" Then
                         ' Raw minus offset is ADC counts against 2.048 V full scale at 1024. For
                         ' example 90 counts gives 0.18 V, /10 gives 0.018, /0.0018 gives 10 A.
                         ' CInt rounds to a whole amp.
-                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Iuit1) / 1024 * 2.048 / 10 / 0.0018)
+                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Nulcorrectie) / 1024 * 2.048 / 10 / 0.0018)
                     End If
                     If ConverterType = "TS800C" Then
-                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Iuit1) / 1024 * 2.048 / 10 / 0.0018)
+                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Nulcorrectie) / 1024 * 2.048 / 10 / 0.0018)
                     End If
                     If ConverterType = "TS400" Then
-                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Iuit1) / 1024 * 2.048 / 10 / 0.00165)
+                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Nulcorrectie) / 1024 * 2.048 / 10 / 0.00165)
                     End If
                     If ConverterType = "TS200" Then
-                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Iuit1) / 1024 * 2.048 / 10 / 0.002)
+                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Nulcorrectie) / 1024 * 2.048 / 10 / 0.002)
                     End If
                     If ConverterType = "TS200" Then
-                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Iuit1) / 1024 * 2.048 / 10 / 0.005)
+                        IoutTemp = CInt((Recbuf(0) * 256 + Recbuf(1) - Nulcorrectie) / 1024 * 2.048 / 10 / 0.005)
                     End If
 
                     ' Clamp, because the zero correction can push a small reading below zero.
                     If IoutTemp < 0 Then IoutTemp = 0
-                    Iuit1 = NulcorrectieIN1
+                    Nulcorrectie = NulcorrectieIN1
                     ' Worked example: 120 counts gives 0.24 V, /20 gives 0.012, /0.00123 gives
                     ' 9.76, rounded by CInt to 10.
-                    IinTemp = CInt((Recbuf(2) * 256 + Recbuf(3) - Iuit1) / 1024 * 2.048 / 20 / 0.00123)
+                    IinTemp = CInt((Recbuf(2) * 256 + Recbuf(3) - Nulcorrectie) / 1024 * 2.048 / 20 / 0.00123)
                     If IinTemp < 0 Then IinTemp = 0
                 End If
 
@@ -392,24 +386,24 @@ Partial Public Class main
                 LabelSpanningIN.Text = Format(VinDisplayTemp, "0.0")
 
                 If ConverterType = "TS800" Then
-                    Iuit1 = NulcorrectieUIT2
+                    Nulcorrectie = NulcorrectieUIT2
                     'De IOut calculation via ISMON2
-                    IoutStatic = CInt((Recbuf(8) * 256 + Recbuf(9) - Iuit1) / 1024 * 2.048 / 10 / 0.0018)
+                    IoutStatic = CInt((Recbuf(8) * 256 + Recbuf(9) - Nulcorrectie) / 1024 * 2.048 / 10 / 0.0018)
                     If IoutStatic < 0 Then IoutStatic = 0
-                    Iuit1 = NulcorrectieIN2
+                    Nulcorrectie = NulcorrectieIN2
                     ' Worked example: 96 counts gives 0.192 V, /20 gives 0.0096, /0.00098 gives
                     ' about 9.8, rounded to 10 A.
-                    IinStatic = CInt((Recbuf(10) * 256 + Recbuf(11) - Iuit1) / 1024 * 2.048 / 20 / 0.00098)
+                    IinStatic = CInt((Recbuf(10) * 256 + Recbuf(11) - Nulcorrectie) / 1024 * 2.048 / 20 / 0.00098)
                     If IinStatic < 0 Then IinStatic = 0
                 End If
 
                 If ConverterType = "TS800C" Then
-                    Iuit1 = NulcorrectieUIT2
+                    Nulcorrectie = NulcorrectieUIT2
                     'De IOut calculation via ISMON2
-                    IoutStatic = CInt((Recbuf(8) * 256 + Recbuf(9) - Iuit1) / 1024 * 2.048 / 10 / 0.0018)
+                    IoutStatic = CInt((Recbuf(8) * 256 + Recbuf(9) - Nulcorrectie) / 1024 * 2.048 / 10 / 0.0018)
                     If IoutStatic < 0 Then IoutStatic = 0
-                    Iuit1 = NulcorrectieIN2
-                    IinStatic = CInt((Recbuf(10) * 256 + Recbuf(11) - Iuit1) / 1024 * 2.048 / 20 / 0.00098)
+                    Nulcorrectie = NulcorrectieIN2
+                    IinStatic = CInt((Recbuf(10) * 256 + Recbuf(11) - Nulcorrectie) / 1024 * 2.048 / 20 / 0.00098)
                     If IinStatic < 0 Then IinStatic = 0
                 End If
 
@@ -546,9 +540,9 @@ Partial Public Class main
                             ' start of the next reply.
                             If SerPort.IsOpen Then
                                 Recv_Length = SerPort.BytesToRead
-                                For DataBits = 1 To Recv_Length
+                                For ByteNr = 1 To Recv_Length
                                     temp = SerPort.ReadByte()
-                                Next DataBits
+                                Next ByteNr
                             End If
                             ' Each type-specific branch drains and returns on its own. The common
                             ' drain below runs only for types with no second request.
@@ -598,9 +592,9 @@ Partial Public Class main
                             End If
                             If SerPort.IsOpen Then
                                 Recv_Length = SerPort.BytesToRead
-                                For DataBits = 1 To Recv_Length
+                                For ByteNr = 1 To Recv_Length
                                     temp = SerPort.ReadByte()
-                                Next DataBits
+                                Next ByteNr
                             End If
                             Return True
                         Else
@@ -713,8 +707,7 @@ Partial Public Class main
                             ' label with its previous text.
                             If Recbuf(2) > 0 Then 'Movmode processing
                                 LabelMovMode.Visible = True
-                                MovModeNumber = Recbuf(2)
-                                Select Case MovModeNumber
+                                Select Case Recbuf(2)
                                     Case 1
                                         LabelMovMode.Text = "mode 1"
                                     Case 2
@@ -730,18 +723,18 @@ Partial Public Class main
                                 LabelFloatMode.Visible = True
                                 IoutTemp = Recbuf(4) * 256 + Recbuf(5)
                                 If IoutTemp < 32768 Then 'the top bit is 0, so plus
-                                    ImaxADC = IoutTemp
-                                    ImaxADC *= 0.01
+                                    IoutDisplay = IoutTemp
+                                    IoutDisplay *= 0.01
                                 Else
                                     ' The two bytes form a signed 16-bit value; subtracting 65536
                                     ' gives the negative reading. For example 0xFF9C = 65436
                                     ' becomes -100, shown as -1.00 A. 0x03E8 = 1000 shows as 10.00
                                     ' A.
                                     IoutTemp = IoutTemp - 65535 - 1
-                                    ImaxADC = IoutTemp
-                                    ImaxADC *= 0.01
+                                    IoutDisplay = IoutTemp
+                                    IoutDisplay *= 0.01
                                 End If
-                                LabelIuit.Text = Format(ImaxADC, "0.00")
+                                LabelIuit.Text = Format(IoutDisplay, "0.00")
                                 'the modes of the c3
                                 If (Recbuf(6) And &H1) > 0 Then
                                     LabelFloatMode.BackColor = System.Drawing.Color.Green
@@ -765,9 +758,9 @@ Partial Public Class main
 
                         If SerPort.IsOpen Then
                             Recv_Length = SerPort.BytesToRead
-                            For DataBits = 1 To Recv_Length
+                            For ByteNr = 1 To Recv_Length
                                 temp = SerPort.ReadByte()
-                            Next DataBits
+                            Next ByteNr
                         End If
                         Return True
                     Else
@@ -794,9 +787,9 @@ Partial Public Class main
                             End If
                             If SerPort.IsOpen Then
                                 Recv_Length = SerPort.BytesToRead
-                                For DataBits = 1 To Recv_Length
+                                For ByteNr = 1 To Recv_Length
                                     temp = SerPort.ReadByte()
-                                Next DataBits
+                                Next ByteNr
                             End If
                             Return True
                         Else
@@ -811,9 +804,9 @@ Partial Public Class main
                     ' Drain reached by the 19-byte types without a second request and by older
                     ' firmware.
                     Recv_Length = SerPort.BytesToRead
-                    For DataBits = 1 To Recv_Length
+                    For ByteNr = 1 To Recv_Length
                         temp = SerPort.ReadByte()
-                    Next DataBits
+                    Next ByteNr
                 End If
                 Return True
             Catch ex As Exception
@@ -827,9 +820,9 @@ errorhandler:
             'also close buffer when not active
             If SerPort.IsOpen Then
                 Recv_Length = SerPort.BytesToRead
-                For DataBits = 1 To Recv_Length
+                For ByteNr = 1 To Recv_Length
                     temp = SerPort.ReadByte()
-                Next DataBits
+                Next ByteNr
             End If
 
             Return result
