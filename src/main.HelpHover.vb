@@ -3,7 +3,7 @@ Partial Public Class main
     Inherits System.Windows.Forms.Form
 
     ' Help on hover: each handler shows the HelpText of its LabelIndexNN row, as ButtonReset_MouseHover
-    ' does. The float group uses 110-113 (as float.Designer.cs wires it), settings 32/33 use 114/115.
+    ' does. The float group uses 110-113, settings 32/33 use 114/115.
 
     Private Sub LabelIndex1_MouseHover(sender As Object, e As EventArgs) Handles LabelIndex1.MouseHover, LabelIndex1Text.MouseHover, LabelSpanningIN.MouseHover
         TextBoxHelp.Text = HelpText(1)

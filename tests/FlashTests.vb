@@ -92,7 +92,7 @@ Public Class FlashTests
     'What the memory holds at 01F0..021F after the file of HexFile is programmed: its 16 bytes at 0200
     ReadOnly Program16 As Byte() = Enumerable.Repeat(CByte(&HFF), 16).Concat(Enumerable.Range(0, 16).Select(Function(i) CByte(i))).Concat(Enumerable.Repeat(CByte(&HFF), 16)).ToArray()
 
-    ''' <summary>The minimal HEX file of protocol.md (00..0F at 0200), or one of record, as Folder/name.hex.</summary>
+    ''' <summary>A minimal HEX file (00..0F at 0200), or one of record, as Folder/name.hex.</summary>
     Function HexFile(name As String, Optional record As String = ":10020000000102030405060708090A0B0C0D0E0F76") As String
         Dim file = IO.Path.Combine(Folder, name & ".hex")
         IO.File.WriteAllText(file, record & vbCrLf & ":00000001FF" & vbCrLf)

@@ -2,7 +2,7 @@
 ''' Stands in for a TS-series DC-DC converter on its serial port (no converter is attached here).
 ''' Usage: mono Converter.exe TYPE [--boot] [--memory=FILE]   (TYPE: TS16002, TS800C3 or TS800C)
 ''' It makes a pseudo-terminal pair with socat, prints "Port: PATH" (the program's end), and
-''' answers on the other end as the protocol notes (shared/notes/protocol.md) say: the commands from
+''' answers on the other end as the program's serial commands expect: the commands from
 ''' its own settings memory (FE 02/01 1F i v write it, FE 11/FE 30 read it back) and measurements
 ''' computed from it, and, after the user-mode handshake (02, 00, 55, 00) or when started with
 ''' --boot (the firmware sits in its bootloader), the bootloader frames over a 64 KB program
@@ -167,7 +167,7 @@ Module Converter
 
     ''' <summary>
     ''' One byte in application mode: FE starts a command; the bytes that came with it after its
-    ''' arguments (stale bytes, protocol.md "Link") are dropped up to the next FE. A 02 that comes
+    ''' arguments (stale bytes) are dropped up to the next FE. A 02 that comes
     ''' on its own starts the user-mode handshake; other bytes are ignored.
     ''' </summary>
     Sub App()
@@ -253,7 +253,7 @@ Module Converter
 
     ''' <summary>
     ''' One bootloader frame 0F 0F payload cs 04 (05 escapes 04, 05, 0F; bytes outside a frame,
-    ''' such as the six 00 of the boot-mode entry, are ignored), answered as protocol.md says.
+    ''' such as the six 00 of the boot-mode entry, are ignored), answered as the program's flash form expects.
     ''' </summary>
     Sub Boot()
         Dim f As New List(Of Byte), b As Byte, n As Integer
