@@ -16,9 +16,6 @@ Partial Public Class main
     ''' </summary>
     Private Sub LoadHelp()
 
-        ' ReDim without Preserve creates 121 fresh elements, 0 to 120, and drops anything stored
-        ' before. Calling LoadHelp again simply rebuilds the table. An index above 120 throws
-        ' IndexOutOfRangeException, so a new entry beyond 120 needs a larger bound here.
         ReDim HelpText(120)
         ' Indices 1-9 are monitor values shown live from the converter, not writable settings.
         ' Index 2 has no text.

@@ -21,15 +21,12 @@ Partial Public Class main
                 End If
             Catch
             Finally
-                ' Processes queued window messages before the form goes away.
                 Application.DoEvents()
             End Try
         End If
     End Sub
 
     Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' VB array bounds are inclusive, so this gives 8193 receive bytes (0 to 8192) and 1025
-        ' send bytes.
         ReDim Recbuf(8192)
         ReDim SendBuf(1024)
         Try
@@ -59,8 +56,6 @@ Partial Public Class main
         LastFileName = "Converter settings"
 
         ComPoort = GetSetting(Application.ProductName, "ComPoort", "ComPoortKey", 1)
-        ' Val returns 0 for text that does not start with a number, so a bad stored value gives a
-        ' baud rate of 0.
         BaudRateValueDefault = Val(GetSetting(Application.ProductName, "ComPoort", "BaudRate", "9600"))
         BaudRateValue = BaudRateValueDefault
 

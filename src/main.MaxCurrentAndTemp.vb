@@ -2,10 +2,6 @@ Namespace RenteRa
 Partial Public Class main
     Inherits System.Windows.Forms.Form
 
-    'when set to true the program runs in demo mode with a simulated TS1600
-
-    'set true to ignore changes in the textboxes
-
     ''' <summary>
     ''' Clamps the entered maximum output current to per-model limits: a fixed cap, then the
     ''' negative check, then a cap derived from TextBoxVoutSet minus TextBoxOnderspanning. Writing
@@ -29,7 +25,7 @@ Partial Public Class main
 
 
         '-----------------------------------------
-        'moving average calculations
+        'multiple output voltage (MOV) mode currents
         '-----------------------------------------
         If ComboBoxMode.SelectedIndex = 1 Then MovIout2 = TextBoxMaxStroom.Text
         If ComboBoxMode.SelectedIndex = 2 Then MovIout3 = TextBoxMaxStroom.Text
@@ -43,8 +39,6 @@ Partial Public Class main
         FlashImax = False
 
         If ConverterType = "TS1600" Or ConverterType = "TS16002" Then
-            ' Val returns 0 for empty or non-numeric text and reads only the leading number, so
-            ' "12,5" counts as 12.
             If Val(TextBoxMaxStroom.Text) > 100 Then
                 TextBoxMaxStroom.Text = "100"
                 TimerImax.Interval = 1000
@@ -182,9 +176,8 @@ Partial Public Class main
         End If
 
         If ConverterType = "TS1600" Or ConverterType = "TS16002" Then
-            ' Imaxdac is an Integer, so the Double result is rounded to the nearest whole number,
-            ' with halves going to the even one. With TextBoxVoutSet 14 and TextBoxOnderspanning
-            ' 10 the limit is 110 - 4 * 3.4 = 96.4, which becomes 96.
+            ' With TextBoxVoutSet 14 and TextBoxOnderspanning 10 the limit is 110 - 4 * 3.4 = 96.4,
+            ' which becomes 96.
             Imaxdac = 110 - ((Val(TextBoxVoutSet.Text) - Val(TextBoxOnderspanning.Text)) * 3.4)
             If (Val(TextBoxVoutSet.Text)) > 20 Then
                 Imaxdac = 80 - ((Val(TextBoxVoutSet.Text) - Val(TextBoxOnderspanning.Text)) * 3.2)

@@ -35,8 +35,6 @@ Partial Public Class main
                     If DemoMode = True Then
                         TextBoxOnderspanning.Text = "12.2"
                         TextBoxVoutSet.Text = "14.4"
-                        ' DoEvents handles queued window messages, including user input, before
-                        ' the type-specific values are written.
                         Application.DoEvents()
                         ' The type checks are separate exact string comparisons, not an Else
                         ' chain. In demo mode only TS1600, TS16002, TS800C, TS800C2, TS800C3,
@@ -884,14 +882,11 @@ Partial Public Class main
                         ' the file is then not read.
                         LastFileName = NamefromPath(OpenFileDialog1.FileName, False)
                         If System.IO.File.Exists(OpenFileDialog1.FileName) Then
-                            ' File number 1 stays open until FileClose below, and no other open
-                            ' may use that number meanwhile.
                             FileOpen(1, OpenFileDialog1.FileName, OpenMode.Input)
                             Dim hstr As String = ""
                             Do Until EOF(1)
-                                ' LineInput drops the line terminator, and each line gets vbCrLf
-                                ' back. The parsing below can therefore rely on CRLF after every
-                                ' line, the last one included, whatever the file used.
+                                ' Every line, the last one included, ends in CRLF for the parser
+                                ' below, whatever the file used.
                                 hstr = hstr + LineInput(1) + vbCrLf
                             Loop
                             FileClose(1)
@@ -984,10 +979,9 @@ Partial Public Class main
                                     If Setting = "TextBoxPin2Hys" Then TextBoxPin2Hys.Text = Value
                                     If Setting = "TextBoxPin2Inschakelvertraging" Then TextBoxPin2Inschakelvertraging.Text = Value
                                     If Setting = "TextBoxPin2Uitschakelvertraging" Then TextBoxPin2Uitschakelvertraging.Text = Value
-                                    ' The inner If owns the Else, so only the exact value "1"
-                                    ' checks the box. Any other value, an empty one included,
-                                    ' unchecks it. Every check box and radio button line below
-                                    ' works the same way.
+                                    ' Only the exact value "1" checks the box. Any other value,
+                                    ' an empty one included, unchecks it. Every check box and
+                                    ' radio button line below works the same way.
                                     If Setting = "CheckBoxIndicatorFlash" Then If Value = "1" Then CheckBoxIndicatorFlash.Checked = True Else CheckBoxIndicatorFlash.Checked = False
                                     If Setting = "CheckBoxMOV" Then If Value = "1" Then mov.CheckBoxMOV.Checked = True Else mov.CheckBoxMOV.Checked = False
                                     If Setting = "CheckBoxBraratiaBMS" Then If Value = "1" Then CheckBoxBraratiaBMS.Checked = True Else CheckBoxBraratiaBMS.Checked = False
@@ -1297,7 +1291,6 @@ Partial Public Class main
         ' OpenSelect is cleared after every case, including a cancelled dialog or a failed load. A
         ' repeated call then only resets LabelTrileenheid1 until a new choice is stored.
         OpenSelect = 0
-        ' Handles queued window messages once more before returning.
         Application.DoEvents()
     End Sub
 End Class

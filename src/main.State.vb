@@ -5,11 +5,6 @@ Namespace RenteRa
 Partial Public Class main
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
-    ''' <summary>
-    ''' All request flags start False, so no request is pending when the form is created.
-    ''' </summary>
     Public RequestTimeClock As Boolean = False
     Public RequestRTC As Boolean = False
     Public RequestWrite As Boolean = False
@@ -20,17 +15,13 @@ Partial Public Class main
     Public Movmode As Boolean = False ' Detect when window is being moved.
     Public ConnectMode As String = "" ' Shows whether it is in test, com or readonly modus
     Public StroomFout As Boolean = False
-    ''' <summary>
-    ''' Typed Object but holds a boxed Boolean, so tests on it are converted at run time rather than
-    ''' checked at compile time.
-    ''' </summary>
     Public LabelWarningActive As Object = False
     Public LabelWarningActiveFlash As Object = False
     Public OnOffInputVoltageEnabled As Boolean = False
     Public VProtectEnabled As Boolean = False
     Public TProtectEnabled As Boolean = False
     Public ExitDemoMode As Boolean = False
-    Public DemoMode As Boolean = False
+    Public DemoMode As Boolean = False 'when set to true the program runs in demo mode with a simulated TS1600
     Public ExitLoop As Boolean = False
     Public Commfalsecounter As Integer = 0
     Public TimerStatusFlag As Boolean = False ' Display Timer is enabled or not
@@ -62,21 +53,12 @@ Partial Public Class main
     Public RequestFloatSettings As Boolean = False 'Request to float voltage
     Public RequestOptions As Boolean = False 'Request to show options
     Public TestCheckBoxPin1Status As Boolean = False
-    Public IgnoreChange As Boolean = False
+    Public IgnoreChange As Boolean = False 'set true to ignore changes in the textboxes
     Public vib As Boolean = False
     Public ConverterReset As Boolean = False 'Converter rebooted after resetting the microcontroller
     Public MouseIoutActive As Boolean = False
-    ''' <summary>
-    ''' WithEvents lets handlers attach to this port's events with Handles clauses. SerialPort
-    ''' raises DataReceived on a secondary thread, so such handlers must marshal back to the UI
-    ''' thread before touching controls.
-    ''' </summary>
     Public WithEvents SerPort As New IO.Ports.SerialPort
 
-    ''' <summary>
-    ''' InitializeComponent builds the designer-declared controls, so code that reads them must come
-    ''' after this call.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -84,11 +66,7 @@ Partial Public Class main
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Finally makes the base Form dispose run even when disposing the components throws,
-        ' so window handles are still released.
         Try
-            ' When disposing is False the call comes from the finalizer, and other managed objects
-            ' must not be touched then.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -8,9 +8,6 @@ Partial Public Class main
         ' refresh buttons stay as they are.
         If IgnoreChange = True Then Exit Sub
 
-        ' Val turns empty or non-numeric text into 0 and reads only leading digits, so "12abc"
-        ' counts as 12. Assigning Text re-raises TextChanged, so a clamped value goes through this
-        ' handler again.
         If Val(TextBoxTProtectTemp1.Text) < -128 Then
             TextBoxTProtectTemp1.Text = "-128"
             Exit Sub                    'the clamped value went through this handler
@@ -97,8 +94,6 @@ Partial Public Class main
 
     Private Sub ButtonSendSettings_EnabledChanged(sender As Object, e As EventArgs) Handles ButtonSendSettings.EnabledChanged
 
-        ' DoEvents runs queued messages, including user input, so other handlers can run before
-        ' this returns.
         Application.DoEvents()
 
     End Sub

@@ -95,28 +95,16 @@ Partial Public Class main
     Public TextBoxVoutFloatBackup As Double
     Public TextBoxIoutFloatBackup As Double
     Public TextBoxDelayFloatBackup As Double
-    ''' <summary>
-    ''' These Strings start as Nothing. Calling .Length or another instance member on one before it
-    ''' is assigned throws, while VB's Len() and &amp; treat Nothing as an empty string.
-    ''' </summary>
     Public MovVout1 As String
     Public MovVout2 As String
     Public MovVout3 As String
     Public MovIout1 As String
     Public MovIout2 As String
     Public MovIout3 As String
-    ''' <summary>
-    ''' Byte fields hold 0 to 255. With integer overflow checks on, storing an out-of-range result
-    ''' throws OverflowException. CByte rounds halves to even, so CByte(2.5) is 2 and CByte(3.5) is
-    ''' 4, while CByte(256) and CByte(-1) throw.
-    ''' </summary>
     Public MaxStroomSetInTS As Byte
     Public stroomfactor_byte1 As Byte
     Public stroomfactor_byte2 As Byte
     Public stroomfactor_byte3 As Byte
-    ''' <summary>
-    ''' Same 0 to 255 range and conversion rules as the other Byte fields.
-    ''' </summary>
     Public ISMONcorr1 As Byte
     Public ISMONcorr2 As Byte
     Public ISMONcorr3 As Byte
@@ -124,36 +112,20 @@ Partial Public Class main
     Public ISMONcorr5 As Byte
     Public LabelWarningFlashNum As Integer
     Public NumModelVar As Byte
-    ''' <summary>
-    ''' Starts as Nothing until a file name is stored, so the same String caution applies.
-    ''' </summary>
     Public LastFileName As String
     Public SaveConfText As String
-    ''' <summary>
-    ''' Same 0 to 255 range and conversion rules as the other Byte fields.
-    ''' </summary>
     Public NulcorrectieIN1 As Byte
     Public NulcorrectieIN2 As Byte
     Public NulcorrectieUIT1 As Byte
     Public NulcorrectieUIT2 As Byte
-    ''' <summary>
-    ''' The correction values also start at 0.0 until they are assigned.
-    ''' </summary>
     Public VinCorrectie As Double
     Public VoutCorrectie As Double
     Public IinCorrectie As Double
     Public IoutCorrectie As Double
-    ''' <summary>
-    ''' Same Integer overflow limit as Commfalsecounter.
-    ''' </summary>
     Public ComCount As Integer
     Public SoftwareversieNummer As Integer
     Public softwareversie As String
     Public softwareversiedatum As String
-    ''' <summary>
-    ''' The array is Nothing until it is assigned or given a size with ReDim. Indexing it or reading
-    ''' Length before then throws NullReferenceException.
-    ''' </summary>
     Public HelpText() As String
 
 End Class
